@@ -1,0 +1,6 @@
+''' <summary>
+''' Shows no close button; pbWait and lblDatapoints are public for updating from outside.
+''' </summary>
+Public Class frmWait
+
+End Class
