@@ -1,0 +1,8 @@
+#!/bin/bash
+# Builds everything (the solution and the pty shim) and runs the tests under Mono and Xvfb.
+set -e
+cd "$(dirname "$0")"
+dotnet build EvviZa.sln -v q -nologo
+mkdir -p 'C:\'
+xvfb-run -a mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe \
+    tests/EvviZa.Tests/bin/Debug/net48/EvviZa.Tests.dll
