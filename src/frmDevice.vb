@@ -8,20 +8,20 @@ Public Class frmDevice
 
         If rbMR320.Checked = True Then
 
-            My.Settings.Mode = OPERATING_MODE.SAMPLE_MODE
+            My.Settings.Mode = OpMode.Normal
             My.Settings.Device = DEVICES.MR320
         ElseIf rbMR330.Checked = True Then
 
-            My.Settings.Mode = OPERATING_MODE.SAMPLE_MODE
+            My.Settings.Mode = OpMode.Normal
             My.Settings.Device = DEVICES.MR330
         ElseIf rbAnalyze.Checked = True Then
 
-            My.Settings.Mode = OPERATING_MODE.ANALYZE_MODE
-            My.Settings.Device = DEVICES.NO_DEVICE
+            My.Settings.Mode = OpMode.Analyzer
+            My.Settings.Device = DEVICES.None
         ElseIf rbSimulate.Checked = True Then
 
-            My.Settings.Mode = OPERATING_MODE.SIMULATE_MODE
-            My.Settings.Device = DEVICES.NO_DEVICE
+            My.Settings.Mode = OpMode.Simulate
+            My.Settings.Device = DEVICES.None
 
         End If
         ' Persists the user settings so the choice holds for later runs.
