@@ -296,7 +296,7 @@ Public Class frmParameters
         End If
 
         'Show Message when outside usual parameters
-        If (ActualLengthPC < 48) Or (ScaleFactor > 49) Then
+        If (GearRatio < 48) Or (GearRatio > 49) Then
             MsgBox("Calibration value is outside expected range." _
                 + vbCrLf + "Please redo Calibration Cycle.", 0, "Procedure Error")
 

@@ -4,8 +4,8 @@
 '     socat PTY,link=/dev/ttyUSB0,raw,echo=0 EXEC:"mono Controller.exe MR330"
 ' Modbus RTU: 03 reads and 06/16 write 16-bit registers (values that stick for the run), &H52,
 ' &H55, &H56 and &H57 are the commands, other function codes get exception 1, a request with a
-' bad CRC gets no answer. Register 0 is the status, 1-2 the position count (it moves through a
-' cycle of 6 s), 3 the level, &H40 on the error counts, &H800 on 250 raw CCD samples. While
+' bad CRC gets no answer. Register 0 is the status, 1-2 the position count (while it streams it
+' moves through a cycle of 6 s, else it rests), 3 the level, &H40 on the error counts, &H800 on 250 raw CCD samples. While
 ' register &H238 (talker) is non-zero it streams the position every (low byte) hardware ticks as
 ' &H64 frames; in operating mode 2 (register &H105) it sends &H65 frames, one per tick.
 ' The MR320 also answers the parameter lines of the setup form Zappy: "R code" and "W code value",
@@ -82,10 +82,15 @@ Module Controller
         Return CLng(8000 * f)
     End Function
 
+    ''' <summary>How far the stream's movement has gone at a moment: none while it does not stream.</summary>
+    Private Function Moved(ByVal ms As Double) As Long
+        Return If(Word(&H238) <> 0, Motion(ms - StreamStart), 0)
+    End Function
+
     ''' <summary>The position count at a moment; below zero it wraps to the top of the full range.</summary>
     Private Function PositionAt(ByVal ms As Double) As Long
         FullCount = CLng(2 ^ Word(&H136) * If(Word(&H137) = 13, 8192, 13950))
-        Dim p = (PositionOffset + Motion(ms)) Mod FullCount
+        Dim p = (PositionOffset + Moved(ms)) Mod FullCount
         Return If(p < 0, p + FullCount, p)
     End Function
 
@@ -99,7 +104,9 @@ Module Controller
                 Return If(i >= 30 AndAlso i < 230 AndAlso (i \ 10) Mod 2 = 1, 200, 20) + Random.Next(3)
         End Select
         Dim value As Integer
-        Words.TryGetValue(register, value)
+        SyncLock Words
+            Words.TryGetValue(register, value)
+        End SyncLock
         Return value
     End Function
 
@@ -166,11 +173,16 @@ Module Controller
             Case 6, 16
                 Dim count = If(func = 6, 1, request(4) * 256 + request(5))
                 Dim offset = If(func = 6, 4, 7)
-                For i = 0 To count - 1
-                    Words(start + i) = request(offset + 2 * i) * 256 + request(offset + 2 * i + 1)
-                Next
-                If start = &H100 Then PositionOffset = Get32(&H100) - Motion(Clock.Elapsed.TotalMilliseconds)
-                If start = &H238 Then StreamStart = Clock.Elapsed.TotalMilliseconds : StreamSent = 0
+                Dim now = Clock.Elapsed.TotalMilliseconds
+                ' The position stays where the movement left it when the stream stops.
+                If start = &H238 Then PositionOffset += Moved(now)
+                SyncLock Words
+                    For i = 0 To count - 1
+                        Words(start + i) = request(offset + 2 * i) * 256 + request(offset + 2 * i + 1)
+                    Next
+                End SyncLock
+                If start = &H100 Then PositionOffset = Get32(&H100) - Moved(now)
+                If start = &H238 Then StreamStart = now : StreamSent = 0
                 If start = &H105 Then FramesStart = Clock.Elapsed.TotalMilliseconds : FramesSent = 0
                 Send(request.GetRange(0, 6))
             Case &H52, &H57

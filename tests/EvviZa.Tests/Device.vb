@@ -7,6 +7,7 @@ Public Class Device
 
     Public Sub New(model As String, Optional link As String = "/dev/ttyUSB0")
         Me.Link = link
+        File.Delete(link)
         Dim exe = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Controller.exe")
         Socat = Process.Start(New ProcessStartInfo("socat", $"PTY,link={link},raw,echo=0 ""EXEC:mono {exe} {model}""") With {.UseShellExecute = False})
         Dim waited = 0
@@ -18,6 +19,8 @@ Public Class Device
 
     ''' <summary>A bare pty pair: the test answers on Peer what the program sends on Link.</summary>
     Public Shared Function Pair(link As String, peer As String) As Process
+        File.Delete(link)
+        File.Delete(peer)
         Dim p = Process.Start(New ProcessStartInfo("socat", $"PTY,link={link},raw,echo=0 PTY,link={peer},raw,echo=0") With {.UseShellExecute = False})
         While Not File.Exists(peer)
             Threading.Thread.Sleep(50)
@@ -25,9 +28,14 @@ Public Class Device
         Return p
     End Function
 
+    ''' <summary>Ends socat as a user would (SIGTERM), so that it removes its link and its program ends.</summary>
+    Public Shared Sub [Stop](socat As Process)
+        If Not socat.HasExited Then Process.Start("kill", socat.Id.ToString()).WaitForExit()
+        socat.WaitForExit(3000)
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
-        If Not Socat.HasExited Then Socat.Kill()
-        Socat.WaitForExit(2000)
-        Threading.Thread.Sleep(200)
+        [Stop](Socat)
+        File.Delete(Link)
     End Sub
 End Class

@@ -76,7 +76,7 @@ Public Class TalkerTests
             End Using
             mr330.Close()
         Finally
-            pair.Kill()
+            Device.Stop(pair)
         End Try
     End Sub
 
