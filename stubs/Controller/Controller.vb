@@ -135,6 +135,7 @@ Module Controller
         Do
             Dim first = input.ReadByte()
             If first < 0 Then Return
+            If first = 10 OrElse first = 13 Then Continue Do
             If first >= AscW("A"c) AndAlso first <= AscW("Z"c) Then
                 Dim line As New Text.StringBuilder(ChrW(first))
                 Dim c = input.ReadByte()

@@ -42,6 +42,19 @@ Public Module Ui
                   Sub(c) DirectCast(c, Button).PerformClick())
     End Sub
 
+    ''' <summary>Clicks the button of that text in the next message box and keeps its text (Mono draws it, so it is read from the box).</summary>
+    Public Function AnswerMessage(button As String) As Func(Of String)
+        Dim text = ""
+        WhenShown(Function(c) TypeOf c Is Button AndAlso c.Text.Replace("&", "") = button AndAlso c.FindForm().Modal,
+                  Sub(c)
+                      Dim box = c.FindForm()
+                      Dim field = box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                      text = box.Text & ": " & If(field Is Nothing, "", CStr(field.GetValue(box)))
+                      DirectCast(c, Button).PerformClick()
+                  End Sub)
+        Return Function() text
+    End Function
+
     ''' <summary>Types the path into the next file dialog and confirms it.</summary>
     Public Sub FileWhenShown(path As String)
         WhenShown(Function(c) TypeOf c Is ComboBox AndAlso DirectCast(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown AndAlso c.FindForm().GetType().Name = "DialogForm",
