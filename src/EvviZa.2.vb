@@ -7,20 +7,20 @@ Partial Public Class EvviZa
 
     Private HrdwrTimeIntvl As Double
     Private Simulate As Boolean
-    Private LogToFile As clsFileOps
+    Private LogToFile As New clsFileOps
     Private PacketSize As Int32
-    Private pktTrigger As clsTrigger
+    Private pktTrigger As New clsTrigger
     Private LogTime As Integer
     Private SampleInterval As Double
     Private ScaleFactor As Double
     Private EncoderResolution As Integer
     Private LogFilePath As String
-    Private SeriesPosition As Series
+    Private SeriesPosition As New Series
     Private WithEvents AutoStartLine As VerticalLineAnnotation
     Private WithEvents AutoEndLine As VerticalLineAnnotation
     Private TrigSim As Integer
     Private SimLevel As Integer
-    Private TestPositioning As frmPosRepeat
+    Private TestPositioning As New frmPosRepeat
     Private pdf As frmPDFReader
 
     Private Sub InitMR330()
@@ -298,7 +298,7 @@ Partial Public Class EvviZa
     End Sub
 
     Private Sub PANTO_MON_FormClosing(ByVal sender As Object, _
-            ByVal e As System.Windows.Forms.FormClosingEventArgs)
+            ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim result As DialogResult = DialogResult.Yes
 
 

@@ -15,10 +15,10 @@ Partial Public Class EvviZa
     Private YAxisMax As Integer 'Max Value of the Y axis
     Private YAxisMin As Integer  'Min Value of the Y axis
 
-    Private SeriesVelocity As Series
-    Private SeriesAccel As Series
-    Private Series2 As Series
-    Private Series3 As Series
+    Private SeriesVelocity As New Series
+    Private SeriesAccel As New Series
+    Private Series2 As New Series
+    Private Series3 As New Series
 
 #End Region
 

@@ -278,7 +278,7 @@ Partial Public Class EvviZa
 
     End Sub
 
-    Dim WithEvents printdocument1 As Drawing.Printing.PrintDocument
+    Dim WithEvents printdocument1 As New Drawing.Printing.PrintDocument
 
     Private Sub PrintDocument1_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles printdocument1.PrintPage
         Dim Image As Drawing.Bitmap

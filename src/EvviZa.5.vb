@@ -388,7 +388,7 @@ Partial Public Class EvviZa
 #End Region
 
 
-    Private Sub Window_ResizeEnd(sender As Object, e As EventArgs)
+    Private Sub Window_ResizeEnd(sender As Object, e As EventArgs) Handles Me.ResizeEnd
         ShowFilePath()
 
     End Sub

@@ -59,9 +59,17 @@ Partial Public Class EvviZa
     Friend WithEvents lblReceive As System.Windows.Forms.Label
 
     Private WithEvents MR330 As clsMR330ModBusTalker
-    Private WithEvents SimTimer As System.Timers.Timer
+    ' Each tick delivers PacketSize = 100 / SampleInterval samples, i.e. 100 ms of data.
+    Private WithEvents SimTimer As New System.Timers.Timer(100)
+    Private DataOutput(), DataVelo(), DataAccel(), DataSavGol() As Double
+    Private BasePath As String
+    Private MeasureSelector As Integer
+    Private sFilter As New Filter
+    Private EventStart, EventLast As Integer
+    Private Packet As New clsFileOps.clsCSV_Data
+    Private LoadCtr As PerformanceCounter
     Private Event TriggerEvent As TriggerEventEventHandler
-    Private Sub EvviZa_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EvviZa_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim MyFormat As New Globalization.CultureInfo("en-US", True)
         ' Forces en-US formatting on this thread, so numbers are formatted and parsed with a '.'
         ' decimal separator whatever the Windows regional settings are.

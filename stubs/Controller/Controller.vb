@@ -5,7 +5,7 @@
 ' Modbus RTU: 03 reads and 06/16 write 16-bit registers (values that stick for the run), &H52,
 ' &H55, &H56 and &H57 are the commands, other function codes get exception 1, a request with a
 ' bad CRC gets no answer. Register 0 is the status, 1-2 the position count (while it streams it
-' moves through a cycle of 6 s, else it rests), 3 the level, &H40 on the error counts, &H800 on 250 raw CCD samples. While
+' moves through a cycle of 8 s, else it rests), 3 the level, &H40 on the error counts, &H800 on 250 raw CCD samples. While
 ' register &H238 (talker) is non-zero it streams the position every (low byte) hardware ticks as
 ' &H64 frames; in operating mode 2 (register &H105) it sends &H65 frames, one per tick.
 ' The MR320 also answers the parameter lines of the setup form Zappy: "R code" and "W code value",
@@ -66,18 +66,18 @@ Module Controller
         Next
     End Sub
 
-    ''' <summary>The movement: rest, a smooth move of 8000 counts, rest, and back, every 6 s.</summary>
+    ''' <summary>The movement: rest 2 s, a smooth move of 8000 counts, rest, and back, every 8 s.</summary>
     Private Function Motion(ByVal ms As Double) As Long
-        Dim t = (ms / 1000) Mod 6
+        Dim t = (ms / 1000) Mod 8
         Dim f As Double
-        If t < 1 Then
+        If t < 2 Then
             f = 0
-        ElseIf t < 2.5 Then
-            f = (1 - Math.Cos((t - 1) / 1.5 * Math.PI)) / 2
-        ElseIf t < 4 Then
+        ElseIf t < 3.5 Then
+            f = (1 - Math.Cos((t - 2) / 1.5 * Math.PI)) / 2
+        ElseIf t < 5 Then
             f = 1
-        ElseIf t < 5.5 Then
-            f = (1 + Math.Cos((t - 4) / 1.5 * Math.PI)) / 2
+        ElseIf t < 6.5 Then
+            f = (1 + Math.Cos((t - 5) / 1.5 * Math.PI)) / 2
         End If
         Return CLng(8000 * f)
     End Function

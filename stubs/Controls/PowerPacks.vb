@@ -14,6 +14,7 @@ Namespace Microsoft.VisualBasic.PowerPacks
         Public Property BorderColor As Color = SystemColors.WindowText
         Public Property BorderWidth As Integer = 1
         Public Property Visible As Boolean = True
+        Public Property Anchor As AnchorStyles = AnchorStyles.Top Or AnchorStyles.Left
         Friend MustOverride Sub Draw(g As Graphics)
     End Class
 
