@@ -13,7 +13,7 @@ Partial Public Class EvviZa
     Private LogTime As Integer
     Private SampleInterval As Double
     Private ScaleFactor As Double
-    Private EncoderResolution As Integer
+    Private EncoderResolution As Integer = 8192
     Private LogFilePath As String
     Private SeriesPosition As New Series
     Private WithEvents AutoStartLine As VerticalLineAnnotation
