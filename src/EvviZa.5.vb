@@ -212,9 +212,9 @@ Partial Public Class EvviZa
 
     Private Sub tsMnuCopyGraph_Click(sender As Object, e As EventArgs) Handles tsMnuCopyGraph.Click, mnuCopyGraph.Click
         Dim ChartImage As Bitmap = GetCombineWindows()
-        ' Without the copy flag, the bitmap is not kept on the clipboard after the application
-        ' exits.
-        Clipboard.SetDataObject(ChartImage)
+        ' SetImage puts it there as a bitmap (Mono's SetDataObject with a bare bitmap offers no
+        ' format) and keeps it after the application exits.
+        Clipboard.SetImage(ChartImage)
     End Sub
 
     Private Sub tsmnuZoom_Click(sender As Object, e As EventArgs) Handles tsmnuZoom.Click

@@ -311,10 +311,11 @@ Public Class clsFileOps
         If WL > 100 Then
             Return False
         Else
+            ' A file still being written may end before "Begin DATA"; its sample count then does not fit.
             Do
                 RzStrg = InputFile.ReadLine
                 If Parse(RzStrg, CSV_Data) Then Exit Do
-            Loop
+            Loop Until InputFile.EndOfStream
             '                  ------------------------------ we need + 1 because to index begins with 0
             Dim SampleCount As Double = CSV_Data.Duration / CSV_Data.SamplingInterval
             If Double.IsNaN(SampleCount) OrElse SampleCount < 0 OrElse _

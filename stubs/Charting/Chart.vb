@@ -341,9 +341,20 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                 For i = Annotations.Count - 1 To 0 Step -1
                     Dim an = Annotations(i)
                     If Not an.Visible Then Continue For
-                    Dim r = Normalized(AnnotationRect(an, g))
-                    r.Inflate(3, 3)
-                    If r.Contains(pt) Then Return New HitTestResult With {.ChartElementType = ChartElementType.Annotation, .[Object] = an}
+                    Dim r = AnnotationRect(an, g)
+                    Dim hit As Boolean
+                    If TypeOf an Is LineAnnotation Then
+                        ' A line is hit within 3 pixels of it.
+                        Dim w = If(TypeOf an Is VerticalLineAnnotation, 0, r.Width), h = If(TypeOf an Is HorizontalLineAnnotation, 0, r.Height)
+                        Dim length2 = w * w + h * h
+                        Dim t = If(length2 = 0, 0, Math.Max(0, Math.Min(1, ((x - r.X) * w + (y - r.Y) * h) / length2)))
+                        hit = Math.Abs(x - (r.X + t * w)) + Math.Abs(y - (r.Y + t * h)) <= 3
+                    Else
+                        r = Normalized(r)
+                        r.Inflate(3, 3)
+                        hit = r.Contains(pt)
+                    End If
+                    If hit Then Return New HitTestResult With {.ChartElementType = ChartElementType.Annotation, .[Object] = an}
                 Next
             End Using
             For Each area In ChartAreas
