@@ -6,4 +6,4 @@ dotnet build EvviZa.sln -v q -nologo
 gcc -shared -fPIC -o stubs/PtyShim/libptyshim.so stubs/PtyShim/ptyshim.c -ldl
 mkdir -p 'C:\'
 LD_PRELOAD=$PWD/stubs/PtyShim/libptyshim.so xvfb-run -a mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe \
-    tests/EvviZa.Tests/bin/Debug/net48/EvviZa.Tests.dll -noshadow
+    tests/EvviZa.Tests/bin/Debug/net48/EvviZa.Tests.dll -noshadow -appdomains denied

@@ -8,7 +8,7 @@ Public Class Device
     Public Sub New(model As String, Optional link As String = "/dev/ttyUSB0")
         Me.Link = link
         File.Delete(link)
-        Dim exe = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Controller.exe")
+        Dim exe = Path.Combine(OutputDir, "Controller.exe")
         Socat = Process.Start(New ProcessStartInfo("socat", $"PTY,link={link},raw,echo=0 ""EXEC:mono {exe} {model}""") With {.UseShellExecute = False})
         Dim waited = 0
         While Not File.Exists(link) AndAlso waited < 5000

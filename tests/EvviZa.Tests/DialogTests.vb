@@ -37,10 +37,12 @@ Public Class DialogTests
     Public Sub AboutBoxFillsItsLabelsFromTheAssembly()
         Using f As New Global.EvviZa.frmAboutBox
             f.Show()
-            Dim info = New Microsoft.VisualBasic.ApplicationServices.AssemblyInfo(GetType(Global.EvviZa.frmAboutBox).Assembly)
+            ' My.Application.Info describes the program that runs: here the test runner.
+            Dim info = New Microsoft.VisualBasic.ApplicationServices.AssemblyInfo(Reflection.Assembly.GetEntryAssembly())
             Assert.Equal(info.ProductName, f.LabelProductName.Text)
             Assert.Equal("Version " & info.Version.ToString, f.LabelVersion.Text)
             Assert.Equal(info.Description, f.TextBoxDescription.Text)
+            Assert.Equal(info.Copyright, f.LabelCopyright.Text)
             Assert.StartsWith("About ", f.Text)
         End Using
     End Sub

@@ -97,23 +97,22 @@ Public Class MainWindowTests
     <Fact>
     Public Sub WithNoControllerTheDeviceDialogChoosesTheMode()
         File.Delete("/dev/ttyUSB0")
+        ' Each showing of the device dialog is answered in turn: first MR320 (there is none either), then Analyze.
         Dim asked = 0
-        WhenShown(Function(c) TypeOf c.FindForm() Is Global.EvviZa.frmDevice AndAlso c.Visible,
-                  Sub(c)
-                      Dim d = DirectCast(c.FindForm(), Global.EvviZa.frmDevice)
-                      asked += 1
-                      d.rbMR320.Checked = True
-                      d.btnOk.PerformClick()
-                      WhenShown(Function(c2) TypeOf c2.FindForm() Is Global.EvviZa.frmDevice AndAlso c2.Visible AndAlso c2.FindForm() IsNot d,
-                                Sub(c2)
-                                    Dim d2 = DirectCast(c2.FindForm(), Global.EvviZa.frmDevice)
-                                    asked += 1
-                                    d2.rbAnalyze.Checked = True
-                                    d2.btnOk.PerformClick()
-                                End Sub)
-                  End Sub)
+        Dim answer As New Timer With {.Interval = 100}
+        AddHandler answer.Tick,
+            Sub()
+                Dim d = Shown(Of Global.EvviZa.frmDevice)()
+                If d Is Nothing OrElse d.Tag IsNot Nothing Then Return
+                d.Tag = True
+                asked += 1
+                If asked = 1 Then d.rbMR320.Checked = True Else d.rbAnalyze.Checked = True
+                d.btnOk.PerformClick()
+            End Sub
+        answer.Start()
         Dim w = Open(0, 2, controlled:=False)
-        Assert.Equal(2, asked)
+        answer.Stop()
+        Assert.True(asked = 2, w.lblDevice.Text & " mode " & Settings.Default.Mode & " dev " & Settings.Default.Device & " forms " & String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(f) f.GetType().Name & f.Visible)))
         Assert.Equal("Data Analyzer", w.lblDevice.Text)
         Assert.Equal(1, Settings.Default.Mode)
         Assert.Equal(0, Settings.Default.Device)
@@ -477,13 +476,10 @@ Public Class MainWindowTests
     <Fact>
     Public Sub HelpShowsTheInstructionsAndTheAboutBox()
         Dim w = Open(3, 0)
-        ' The window looks in BaseDirectory & "Documents\"; under the test runner BaseDirectory has no
-        ' trailing separator, so the folder it names is "...net48Documents".
-        Dim docs = AppDomain.CurrentDomain.BaseDirectory
-        If Not docs.EndsWith("/") Then
-            Directory.CreateDirectory(docs & "Documents")
-            File.Copy(IO.Path.Combine(docs, "Documents", "Instructions.pdf"), docs & "Documents/Instructions.pdf", True)
-        End If
+        ' The window looks in BaseDirectory & "Documents\", next to the program that runs: here the test runner.
+        Dim docs = AppDomain.CurrentDomain.BaseDirectory & "Documents"
+        Directory.CreateDirectory(docs)
+        File.Copy(IO.Path.Combine(OutputDir, "Documents", "Instructions.pdf"), IO.Path.Combine(docs, "Instructions.pdf"), True)
         w.mnuInstructions.PerformClick()
         Pump(300)
         Dim pdf = Shown(Of Global.EvviZa.frmPDFReader)()
@@ -497,7 +493,7 @@ Public Class MainWindowTests
                       a.OKButton.PerformClick()
                   End Sub)
         w.mnuAbout.PerformClick()
-        Assert.Equal("EvviZa", product)
+        Assert.Equal(New Microsoft.VisualBasic.ApplicationServices.AssemblyInfo(Reflection.Assembly.GetEntryAssembly()).ProductName, product)
     End Sub
 
     <Fact>
@@ -518,6 +514,27 @@ Public Class MainWindowTests
         Dim s = Open(3, 0)
         s.mnuExit.PerformClick()
         Assert.True(s.IsDisposed)
+    End Sub
+
+    Private Shared Function Run(command As String, arguments As String) As String
+        Dim p = Process.Start(New ProcessStartInfo(command, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim output = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return output.Trim()
+    End Function
+
+    <Fact>
+    Public Sub AbortInTheDeviceDialogEndsTheProgram()
+        ' The dialog's Abort ends the whole program, so it runs as its own process, clicked as a user does.
+        File.Delete("/dev/ttyUSB0")
+        Dim program = Process.Start(New ProcessStartInfo("mono", IO.Path.Combine(OutputDir, "EvviZa.exe")) With {.UseShellExecute = False})
+        Try
+            Dim dialog = Run("timeout", "20 xdotool search --sync --onlyvisible --name ^Devices")
+            Run("xdotool", $"mousemove --window {dialog} 260 272 click 1")
+            Assert.True(program.WaitForExit(10000))
+        Finally
+            If Not program.HasExited Then program.Kill()
+        End Try
     End Sub
 
 End Class

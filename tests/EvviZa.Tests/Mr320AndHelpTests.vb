@@ -37,7 +37,7 @@ Public Class Mr320AndHelpTests
     Public Sub PdfReaderOpensTheInstructionsByTheirHintAndSaysSoWhenThereAreNone()
         Using f As New Global.EvviZa.frmPDFReader
             f.SetNameHint = "INST"
-            f.SetPathName = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Documents") & "\"
+            f.SetPathName = IO.Path.Combine(OutputDir, "Documents") & "\"
             f.Show()
             Assert.Equal("Instructions.pdf", f.Text)
             Assert.Equal(2, f.pnlPages.Controls.Count)

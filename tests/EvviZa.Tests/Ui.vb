@@ -65,6 +65,9 @@ Public Module Ui
                   End Sub)
     End Sub
 
+    ''' <summary>The folder of the test assembly, where the build put the program and its files.</summary>
+    Public ReadOnly Property OutputDir As String = IO.Path.GetDirectoryName(GetType(Ui).Assembly.Location)
+
     Public Function TempFile(name As String) As String
         Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), "evviza-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(dir)
