@@ -530,11 +530,37 @@ Public Class MainWindowTests
         Dim program = Process.Start(New ProcessStartInfo("mono", IO.Path.Combine(OutputDir, "EvviZa.exe")) With {.UseShellExecute = False})
         Try
             Dim dialog = Run("timeout", "20 xdotool search --sync --onlyvisible --name ^Devices")
-            Run("xdotool", $"mousemove --window {dialog} 260 272 click 1")
-            Assert.True(program.WaitForExit(10000))
+            ' Abort, where Mono draws it (its title bar and font scale the designer's 223, 261); the dialog
+            ' may take a moment to take clicks once it is mapped.
+            For attempt = 1 To 5
+                Threading.Thread.Sleep(500)
+                Run("xdotool", $"mousemove --window {dialog} 306 311 click 1")
+                If program.WaitForExit(2000) Then Exit For
+            Next
+            Assert.True(program.HasExited)
         Finally
             If Not program.HasExited Then program.Kill()
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub PrintPreviewAndPageSetupPrintTheCombinedPicture()
+        Dim w = Open(3, 0)
+        Dim document = DirectCast(w.GetType().GetProperty("printdocument1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(w), Drawing.Printing.PrintDocument)
+        Dim pages = 0
+        AddHandler document.PrintPage, Sub(sender, e) pages += 1
+        w.mnuPrint.PerformClick()
+        Assert.Equal(1, pages)
+        Assert.Equal(2, w.Chart1.Series("Position").BorderWidth)
+
+        WhenShown(Function(c) TypeOf c.FindForm() Is PrintPreviewDialog AndAlso c.Visible, Sub(c) c.FindForm().Close())
+        w.mnuPrintPreview.PerformClick()
+        Assert.Equal(2, pages)
+
+        ClickWhenShown("OK")
+        w.mnuPageSetup.PerformClick()
+        Assert.Equal(3, pages)
+        Assert.True(document.DefaultPageSettings.Landscape)
     End Sub
 
 End Class
