@@ -366,18 +366,18 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                     If index < 0 OrElse index >= s.Points.Count Then Continue For
                     Dim yAxis = If(s.YAxisType = AxisType.Secondary, area.AxisY2, area.AxisY)
                     If Math.Abs(yAxis.ToPixel(s.Points(index).YValues(0), plot) - y) <= 5 Then
-                        Return New HitTestResult With {.ChartElementType = ChartElementType.DataPoint, .Series = s, .PointIndex = index, .ChartArea = area}
+                        Return New HitTestResult With {.ChartElementType = ChartElementType.DataPoint, .Series = s, .PointIndex = index}
                     End If
                 Next
             Next
             If ChartAreas.Count > 0 Then
                 Dim area = ChartAreas(0), plot = PlotRect(area)
                 If y > plot.Bottom AndAlso x >= plot.Left AndAlso x <= plot.Right Then
-                    Return New HitTestResult With {.ChartElementType = ChartElementType.AxisLabels, .Axis = area.AxisX, .ChartArea = area}
+                    Return New HitTestResult With {.ChartElementType = ChartElementType.AxisLabels, .Axis = area.AxisX}
                 ElseIf y >= plot.Top AndAlso y <= plot.Bottom AndAlso (x < plot.Left OrElse x > plot.Right) Then
-                    Return New HitTestResult With {.ChartElementType = ChartElementType.AxisLabels, .Axis = If(x < plot.Left, area.AxisY, area.AxisY2), .ChartArea = area}
+                    Return New HitTestResult With {.ChartElementType = ChartElementType.AxisLabels, .Axis = If(x < plot.Left, area.AxisY, area.AxisY2)}
                 ElseIf plot.Contains(pt) Then
-                    Return New HitTestResult With {.ChartElementType = ChartElementType.PlottingArea, .ChartArea = area}
+                    Return New HitTestResult With {.ChartElementType = ChartElementType.PlottingArea}
                 End If
             End If
             Return New HitTestResult
@@ -416,7 +416,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                 Dim hit = HitTest(e.X, e.Y)
                 Dim text = ""
                 If hit.ChartElementType = ChartElementType.DataPoint Then
-                    Dim args As New ToolTipEventArgs(e.X, e.Y, "", hit)
+                    Dim args As New ToolTipEventArgs(hit)
                     RaiseEvent GetToolTipText(Me, args)
                     text = args.Text
                 End If
@@ -443,7 +443,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             ElseIf area.CursorX.IsUserEnabled AndAlso plot.Contains(e.Location) Then
                 area.CursorX.Position = Snap(area.AxisX.FromPixel(e.X, plot), area.CursorX.Interval)
                 area.CursorY.Position = Snap(area.AxisY.FromPixel(e.Y, plot), area.CursorY.Interval)
-                RaiseEvent CursorPositionChanged(Me, New CursorEventArgs(area, area.AxisX, area.CursorX.Position))
+                RaiseEvent CursorPositionChanged(Me, New CursorEventArgs(area.AxisX, area.CursorX.Position))
             End If
             Invalidate()
         End Sub

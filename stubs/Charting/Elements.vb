@@ -79,27 +79,10 @@ Namespace System.Windows.Forms.DataVisualization.Charting
     End Enum
     Public Enum ChartElementType
         [Nothing]
-        Title
         PlottingArea
         Axis
-        TickMarks
-        Gridlines
-        StripLines
-        AxisLabelImage
         AxisLabels
-        AxisTitle
-        ScrollBarThumbTracking
-        ScrollBarSmallDecrement
-        ScrollBarSmallIncrement
-        ScrollBarLargeDecrement
-        ScrollBarLargeIncrement
-        ScrollBarZoomReset
         DataPoint
-        DataPointLabel
-        LegendArea
-        LegendTitle
-        LegendHeader
-        LegendItem
         Annotation
     End Enum
 
@@ -461,13 +444,6 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Public Property XAxisType As AxisType
         Public Property YAxisType As AxisType
         Public ReadOnly Property Points As New DataPointCollection
-
-        Public Sub New()
-        End Sub
-
-        Public Sub New(name As String)
-            Me.Name = name
-        End Sub
     End Class
 
     Public Class Title
@@ -509,18 +485,16 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Public Property PointIndex As Integer = -1
         Public Property Series As Series
         Public Property Axis As Axis
-        Public Property ChartArea As ChartArea
         Public Property [Object] As Object
     End Class
 
     Public Class CursorEventArgs
         Inherits EventArgs
-        Public ReadOnly Property ChartArea As ChartArea
         Public ReadOnly Property Axis As Axis
         Public Property NewPosition As Double
 
-        Public Sub New(chartArea As ChartArea, axis As Axis, newPosition As Double)
-            Me.ChartArea = chartArea : Me.Axis = axis : Me.NewPosition = newPosition
+        Public Sub New(axis As Axis, newPosition As Double)
+            Me.Axis = axis : Me.NewPosition = newPosition
         End Sub
     End Class
 
@@ -535,13 +509,11 @@ Namespace System.Windows.Forms.DataVisualization.Charting
 
     Public Class ToolTipEventArgs
         Inherits EventArgs
-        Public ReadOnly Property X As Integer
-        Public ReadOnly Property Y As Integer
         Public ReadOnly Property HitTestResult As HitTestResult
         Public Property Text As String = ""
 
-        Public Sub New(x As Integer, y As Integer, text As String, result As HitTestResult)
-            Me.X = x : Me.Y = y : Me.Text = text : HitTestResult = result
+        Public Sub New(result As HitTestResult)
+            HitTestResult = result
         End Sub
     End Class
 

@@ -7,9 +7,6 @@ Namespace MicControls
 
         Public Enum Colors
             Green
-            Red
-            Yellow
-            Blue
         End Enum
 
         Private _Value As Boolean

@@ -13,7 +13,6 @@ Namespace Microsoft.VisualBasic.PowerPacks
         Public Property Name As String
         Public Property BorderColor As Color = SystemColors.WindowText
         Public Property BorderWidth As Integer = 1
-        Public Property Visible As Boolean = True
         Public Property Anchor As AnchorStyles = AnchorStyles.Top Or AnchorStyles.Left
         Friend MustOverride Sub Draw(g As Graphics)
     End Class
@@ -78,7 +77,7 @@ Namespace Microsoft.VisualBasic.PowerPacks
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
             MyBase.OnPaint(e)
             For Each s In Shapes
-                If s.Visible Then s.Draw(e.Graphics)
+                s.Draw(e.Graphics)
             Next
         End Sub
     End Class

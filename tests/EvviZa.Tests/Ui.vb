@@ -38,8 +38,7 @@ Public Module Ui
 
     ''' <summary>Clicks the button of that text in the next message box or dialog.</summary>
     Public Sub ClickWhenShown(text As String)
-        WhenShown(Function(c) TypeOf c Is Button AndAlso c.Text.Replace("&", "") = text AndAlso c.FindForm().Modal,
-                  Sub(c) DirectCast(c, Button).PerformClick())
+        AnswerMessage(text)
     End Sub
 
     ''' <summary>Clicks the button of that text in the next message box and keeps its text (Mono draws it, so it is read from the box).</summary>
