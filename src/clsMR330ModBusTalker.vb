@@ -48,6 +48,8 @@ Public Class clsMR330ModBusTalker
         "Position Jump", "EEPROM Error", "Over Temperature", "Supply Voltage"}
     Private Const ReplyTimeout As Integer = 300
     Private Port As SerialPort
+    Private Reader As Thread
+    Private Stopping As Boolean
     Private ReadOnly Replies As New BlockingCollection(Of Byte())
     Private ReadOnly Packets As New BlockingCollection(Of Integer())
     Private ReadOnly Transaction As New Object
@@ -88,8 +90,8 @@ Public Class clsMR330ModBusTalker
             RaiseEvent AckNack("Port " & ComPortName & " not available", 5)
             Return
         End Try
-        Dim reader As New Thread(AddressOf ReadLoop) With {.IsBackground = True}
-        reader.Start(Port)
+        Reader = New Thread(AddressOf ReadLoop) With {.IsBackground = True}
+        Reader.Start(Port)
         IsConnected = R400_DeviceName <> ""
     End Sub
 
@@ -111,6 +113,10 @@ Public Class clsMR330ModBusTalker
     Public Sub Close()
         IsConnected = False
         If Port IsNot Nothing Then
+            ' The reader ends first: a read on a closed port would take another file's bytes.
+            Stopping = True
+            If Thread.CurrentThread IsNot Reader Then Reader.Join()
+            Stopping = False
             Try
                 Port.Close()
             Catch ex As Exception
@@ -189,7 +195,7 @@ Public Class clsMR330ModBusTalker
                         Replies.Add(frame)
                 End Select
             Loop
-        Loop While sp.IsOpen
+        Loop Until Stopping
     End Sub
 
     ''' <summary>Sends one request and waits for its reply; Nothing when there is none or it is wrong.</summary>
