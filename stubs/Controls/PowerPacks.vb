@@ -58,7 +58,7 @@ Namespace Microsoft.VisualBasic.PowerPacks
         End Sub
     End Class
 
-    ''' <summary>The control that holds the shapes and draws them, lying behind the other controls.</summary>
+    ''' <summary>The control that holds the shapes and draws them, lying behind the other controls, also those added after it.</summary>
     Public Class ShapeContainer
         Inherits Control
 
@@ -71,7 +71,7 @@ Namespace Microsoft.VisualBasic.PowerPacks
 
         Protected Overrides Sub OnParentChanged(e As EventArgs)
             MyBase.OnParentChanged(e)
-            If Parent IsNot Nothing Then Dock = DockStyle.Fill : SendToBack()
+            If Parent IsNot Nothing Then Dock = DockStyle.Fill : SendToBack() : AddHandler Parent.ControlAdded, Sub() SendToBack()
         End Sub
 
         Protected Overrides Sub OnPaint(e As PaintEventArgs)

@@ -31,6 +31,8 @@ Public Class SetupFormTests
         Assert.Equal("2048", z.txtPosition.Text)
         ' 2048 counts at 23 counts a degree (8192 a turn).
         Assert.Equal(89.04F, z.AGauge1.Value, 2)
+        ' The dial lies above the shapes' container (a lower index is nearer the front).
+        Assert.True(z.tbSysInfo.Controls.GetChildIndex(z.AGauge1) < z.tbSysInfo.Controls.GetChildIndex(z.ShapeContainer1))
         Assert.Equal("3", z.txtSysStat.Text)
         Assert.Equal("No Edge Found", z.lblStatusDemo.Text)
         Assert.InRange(z.pbarLevel.Value, 350, 520)
