@@ -273,6 +273,7 @@ Partial Public Class EvviZa
         PageSetupDialog1.Document = printdocument1
         If PageSetupDialog1.ShowDialog() = DialogResult.OK Then
             printdocument1.PrinterSettings = PageSetupDialog1.PrinterSettings
+            printdocument1.PrintController = New Drawing.Printing.StandardPrintController
             printdocument1.Print()
         End If
 
@@ -304,6 +305,7 @@ Partial Public Class EvviZa
         Chart1.Invalidate()
 
         printdocument1.DefaultPageSettings.Landscape = True
+        printdocument1.PrintController = New Drawing.Printing.StandardPrintController
         printdocument1.Print()
 
         SeriesPosition.BorderWidth = 2

@@ -549,17 +549,24 @@ Public Class MainWindowTests
         Dim document = DirectCast(w.GetType().GetProperty("printdocument1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(w), Drawing.Printing.PrintDocument)
         Dim pages = 0
         AddHandler document.PrintPage, Sub(sender, e) pages += 1
+        ' The jobs that reached the printer (CUPS keeps the finished ones too).
+        Dim jobs = Function() Run("lpstat", "-W all -o").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
+        Dim before = jobs()
         w.mnuPrint.PerformClick()
         Assert.Equal(1, pages)
+        Assert.Equal(before + 1, jobs())
         Assert.Equal(2, w.Chart1.Series("Position").BorderWidth)
 
         WhenShown(Function(c) TypeOf c.FindForm() Is PrintPreviewDialog AndAlso c.Visible, Sub(c) c.FindForm().Close())
         w.mnuPrintPreview.PerformClick()
         Assert.Equal(2, pages)
 
+        ' After a preview, Print and Page Setup still print on the printer.
+        w.mnuPrint.PerformClick()
         ClickWhenShown("OK")
         w.mnuPageSetup.PerformClick()
-        Assert.Equal(3, pages)
+        Assert.Equal(4, pages)
+        Assert.Equal(before + 3, jobs())
         Assert.True(document.DefaultPageSettings.Landscape)
     End Sub
 
