@@ -549,8 +549,9 @@ Public Class MainWindowTests
         Dim document = DirectCast(w.GetType().GetProperty("printdocument1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(w), Drawing.Printing.PrintDocument)
         Dim pages = 0
         AddHandler document.PrintPage, Sub(sender, e) pages += 1
-        ' The jobs that reached the printer (CUPS keeps the finished ones too).
-        Dim jobs = Function() Run("lpstat", "-W all -o").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
+        ' The number of the last job that reached the printer (CUPS lists the finished ones too, as PDF-<number>).
+        Dim jobs = Function() Run("lpstat", "-W all -o").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).
+            Select(Function(line) CInt(line.Split(" "c)(0).Split("-"c).Last())).DefaultIfEmpty().Max()
         Dim before = jobs()
         w.mnuPrint.PerformClick()
         Assert.Equal(1, pages)
