@@ -99,7 +99,7 @@ Partial Public Class EvviZa
             If Mode = 13 Then
                 EncoderResolution = 8192 '(** WARNING ** The MR330 is set for 8192, not 16384.)
             Else
-                EncoderResolution = 13950
+                EncoderResolution = 16384
             End If
             ' Full range is counts per turn times 2 to the power of the turn count. For example, 4
             ' turns at 8192 gives 16 * 8192 = 131072, and the half used for the sign test is
@@ -620,6 +620,7 @@ Partial Public Class EvviZa
         lblveloMinVal.Text = "---.--"
         lblAccelMinVal.Text = "---.--"
         lblAccelMaxVal.Text = "---.--"
+        lblAccelAvgVal.Text = "---.--"
 
     End Sub
     ''' <summary>

@@ -341,7 +341,7 @@ Partial Public Class EvviZa
             .AxisX.LabelStyle.Enabled = False
 
             .AxisX.Minimum = 0
-            .AxisX.Maximum = .AxisX.Maximum
+            .AxisX.Maximum = area.AxisX.Maximum
             .AxisX2.Minimum = 0
             .AxisX2.Maximum = 1000
             ' This always aligns with the first area by name ("BaseChart"), whatever area was

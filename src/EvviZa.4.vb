@@ -292,6 +292,7 @@ Partial Public Class EvviZa
         ' Units are hundredths of an inch: 1.5 inch margins and an 8 inch width, height keeping
         ' the aspect ratio, e.g. 1200x600 prints as 800x400.
         e.Graphics.DrawImage(Image, 150, 150, 800, CInt(800 * r))
+        Image.Dispose()
 
     End Sub
 
@@ -400,7 +401,7 @@ Partial Public Class EvviZa
             LogTimeStart = 0
         End If
         l = ViewMax - StartIndex
-        T_d = New System.TimeSpan(0, 0, 0, LogTimeStart - 0)
+        T_d = New System.TimeSpan(0, 0, 0, 0, LogTimeStart - 0)
         OrigTime = OrigTime.Add(T_d)
 
         strWriteCSV.WriteLine(Chart1.Titles(0).Text)
@@ -426,10 +427,10 @@ Partial Public Class EvviZa
         End If
         Application.DoEvents()
 
-        If ViewMax - StartIndex >= SeriesPosition.Points.Count Then
-            ViewMax = SeriesPosition.Points.Count - StartIndex - 1
+        If ViewMax >= SeriesPosition.Points.Count Then
+            ViewMax = SeriesPosition.Points.Count - 1
         End If
-        For i = StartIndex + 1 To ViewMax - 1
+        For i = StartIndex To ViewMax - 1
             strWriteCSV.WriteLine("{0:0.00}" & vbTab & "{1:0.000}" & vbTab &
                                   "{2:0.000}" & vbTab & "{3:0.000}",
                                   LogTimeStart, SeriesPosition.Points(i).YValues(0),
@@ -513,6 +514,8 @@ Partial Public Class EvviZa
         objGraphics.DrawImage(BmpGraph, 0, 0, BmpGraph.Width, BmpGraph.Height)
         objGraphics.DrawImage(BmpTable, BmpGraph.Width, 0, BmpTable.Width, BmpGraph.Height)
         objGraphics.Dispose()
+        BmpTable.Dispose()
+        BmpGraph.Dispose()
 
         Return BmpCombined
 
@@ -587,7 +590,9 @@ Partial Public Class EvviZa
         Try
             LogToFile.SaveMeasurements(DataOutput, DataVelo, DataAccel, LogTime, TimeOccurred)
 
-            GetCombineWindows.Save(My.Settings.LogFilePath & "/" & LogToFile.GetFileName & "p" & ".png", ImageFormat.Png)
+            Using Combined As Bitmap = GetCombineWindows()
+                Combined.Save(My.Settings.LogFilePath & "/" & LogToFile.GetFileName & "p" & ".png", ImageFormat.Png)
+            End Using
         Catch ex As Exception
             Beep()
             ' Stops a running monitor before the message box, using the same click as the button.
@@ -619,9 +624,8 @@ Partial Public Class EvviZa
 
         count = Avgnum
         loop1 = count - 1
-        ' CInt rounds halves to even, so the window offset is 2 for both Avgnum 3 and 5 and 4 for
-        ' Avgnum 7.
-        loop2 = CInt(count / 2)
+        ' The average goes to the window's centre: offset 1 for Avgnum 3, 2 for 5 and 3 for 7.
+        loop2 = count \ 2
         For i = 0 To TmpSmth.Length - count - 1
             Average = 0
             For avg = i To i + loop1

@@ -33,13 +33,13 @@ Partial Public Class EvviZa
         For i = 0 To DataSource.Length - (Delta + 1)
             DataOut(i + Offset) = Math.Abs((Temp(i + Delta) - Temp(i)) / DeltaT)
         Next
-        ' The first Offset and last HalfDelta slots have no full window. They are filled with an
-        ' inner computed value so the series has no gaps at its ends.
+        ' The first Offset and last HalfDelta slots have no full window. They are filled with the
+        ' nearest computed value so the series has no gaps at its ends.
         For i = 0 To Offset - 1
             DataOut(i) = DataOut(Offset)
         Next
         For i = DataOut.Length - HalfDelta To DataOut.Length - 1
-            DataOut(i) = DataOut(DataOut.Length - Offset - 1)
+            DataOut(i) = DataOut(DataOut.Length - HalfDelta - 1)
         Next
     End Sub
 
@@ -62,7 +62,7 @@ Partial Public Class EvviZa
             DataOut(i) = DataOut(Offset)
         Next
         For i = DataOut.Length - HalfDelta To DataOut.Length - 1
-            DataOut(i) = DataOut(DataOut.Length - Offset)
+            DataOut(i) = DataOut(DataOut.Length - HalfDelta - 1)
         Next
     End Sub
 
@@ -118,6 +118,7 @@ Partial Public Class EvviZa
                 Case Else
                     MsgBox("Invalid File - Did not save Image" & vbCrLf & "Add Extension", MsgBoxStyle.OkOnly)
             End Select
+            ChartImage.Dispose()
         End If
     End Sub
 
@@ -384,6 +385,7 @@ Partial Public Class EvviZa
         Dim Path = lvFiles.SelectedItems(0).SubItems(1).Text
         Application.UseWaitCursor = True
         RetrieveFile(Path)
+        Application.UseWaitCursor = False
     End Sub
 #End Region
 

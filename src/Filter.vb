@@ -57,7 +57,7 @@ Public Class Filter
         coef(9, 10) = -21 : coef(9, 11) = -42 : coef(9, 12) = 0 : coef(9, 13) = 805
 
         coef(10, 0) = 467 : coef(10, 1) = 462 : coef(10, 2) = 447 : coef(10, 3) = 422 : coef(10, 4) = 387
-        coef(10, 5) = 343 : coef(10, 6) = 287 : coef(10, 7) = 222 : coef(10, 8) = 147 : coef(10, 9) = 62
+        coef(10, 5) = 342 : coef(10, 6) = 287 : coef(10, 7) = 222 : coef(10, 8) = 147 : coef(10, 9) = 62
         coef(10, 10) = -33 : coef(10, 11) = -138 : coef(10, 12) = -253 : coef(10, 13) = 5175
     End Sub
     Public Function SavgolFilter(ByVal DataIn() As Double, ByVal Degree As Integer) As Double()
@@ -79,8 +79,9 @@ Public Class Filter
         ' Degree 5 maps to row 0 and Degree 25 to row 10.
         indxCoefDeg = (Degree - 2) \ 2 - 1 ' calculate index for coef array
         m = CInt((Degree + 1) / 2)   'calculate margin points
-        ' Half width of the window, 2 for Degree 5 and 12 for Degree 25.
-        c = CInt((Degree - 1) / 2)
+        ' Half width of the row's window, 2 for Degree 5 and 12 for Degree 25; an even Degree
+        ' takes the next odd window, so 6 gives 3.
+        c = Degree \ 2
         divisor = coef(indxCoefDeg, 13)
         ' Only points with c neighbours on both sides are smoothed. Degree 5 gives (17*x(p) +
         ' 12*(x(p-1) + x(p+1)) - 3*(x(p-2) + x(p+2))) / 35.

@@ -14,7 +14,7 @@ Public Class ZapView
 
     Private PageReady As Boolean
     Private Resolution As Integer
-    Private divider As Integer
+    Private divider As Double
     Private EngMode As Boolean
 
     Private Sub ZapView_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -58,23 +58,22 @@ Public Class ZapView
 
         DataGridView1.DataSource = MR330.ListCommands
 
-        ' Only readings 13 and 14 set Resolution. Any other value leaves Resolution as it was
-        ' before.
+        ' A reading of 13 is 8192 counts a turn; any other, 14 included, is 16384, as the main
+        ' window takes it.
         Select Case CInt(MR330.R137_Resolution)
 
             Case 13
 
                 Resolution = 8192
 
-            Case 14
+            Case Else
 
-                Resolution = 13950
+                Resolution = 16384
 
         End Select
 
-        ' Integer steps per degree, rounded: 8192 / 360 = 22.76 gives 23, and 13950 / 360 = 38.75
-        ' gives 39.
-        divider = CInt(Resolution / 360)
+        ' Counts per degree: 8192 / 360 = 22.76, and 16384 / 360 = 45.51.
+        divider = Resolution / 360
 
 
     End Sub
@@ -161,8 +160,8 @@ Public Class ZapView
         txtPosition.Text = Pos.ToString("0")
 
         ' IEEERemainder folds Pos into ±Resolution/2, so the result can be negative. With
-        ' Resolution 8192 and divider 23, Pos 6000 gives 6000 - 8192 = -2192, / 23 = -95.3, and
-        ' the next line makes it 264.7.
+        ' Resolution 8192 and divider 22.76, Pos 6000 gives 6000 - 8192 = -2192, / 22.76 = -96.3,
+        ' and the next line makes it 263.7.
         Pos2 = CSng(IEEERemainder(Pos, Resolution) / divider)
 
         If Pos2 < 0 Then Pos2 = Pos2 + 360
@@ -214,7 +213,8 @@ Public Class ZapView
 
         direction = MR330.R20B_Direction
 
-        ' Only "1" checks the box; any other reply unchecks it.
+        ' Only "1" checks the box; any other reply unchecks it. Showing it writes nothing back.
+        RemoveHandler cbDirection.CheckedChanged, AddressOf cbDirection_CheckedChanged
         If direction = "1" Then
             cbDirection.Checked = True
 
@@ -222,11 +222,12 @@ Public Class ZapView
             cbDirection.Checked = False
 
         End If
+        AddHandler cbDirection.CheckedChanged, AddressOf cbDirection_CheckedChanged
 
     End Sub
     ''' <summary>
-    ''' This also fires when UpdateDirection changes Checked, so reading the direction can write it
-    ''' back and save EEPROM.
+    ''' A change by the user writes the direction and saves EEPROM; UpdateDirection's change does
+    ''' not reach here.
     ''' </summary>
     Private Sub cbDirection_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbDirection.CheckedChanged
         btnSetEEPROM.Visible = True
@@ -338,6 +339,7 @@ Public Class ZapView
             .HideSelection = False
             .MultiSelect = False
 
+            .Columns.Clear()
             .Columns.Add("No", 40)
             .Columns.Add("Description", 130)
             .Columns.Add("Count", 50)

@@ -166,6 +166,7 @@ Public Class clsDiagnosticReport
 
             Catch Ex
 
+                If PG_File_Stream IsNot Nothing Then PG_File_Stream.Close()
                 MessageBox.Show("File by Name " + PG_File_Local + " was not saved", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End Try
 

@@ -96,10 +96,13 @@ Public Class clsFileOps
         FHeader.Filename = Filename
         FHeader.Path = Filepath
         ' Turns off the time-stamped name so the caller's name and path are used. It is set back
-        ' afterwards so later calls without a name get a generated one again.
+        ' afterwards, also when the save fails, so later calls without a name get a generated one again.
         GenerateFileName = False
-        SaveMeasurements(DataP, DataV, DataA, LogTime, TimeOccurred)
-        GenerateFileName = True
+        Try
+            SaveMeasurements(DataP, DataV, DataA, LogTime, TimeOccurred)
+        Finally
+            GenerateFileName = True
+        End Try
     End Sub
 
     Public Sub SaveMeasurements(ByRef DataP() As Double, ByRef DataV() As Double, _
@@ -143,15 +146,18 @@ Public Class clsFileOps
         Grate = My.Settings.GearRatio
         Application.DoEvents()
 
-        ' DataV and DataA must be at least as long as DataP.
-        For Indx = 0 To DataP.Length - 1
-            WStrg = DataP(Indx).ToString("0.00000") & "," & DataV(Indx).ToString("0.00000") & "," & DataA(Indx).ToString("0.00000")
-            ' Tm starts at 0 and grows by the sampling interval. With 2.0 the rows read 0.000,
-            ' 2.000, 4.000.
-            LogFile.WriteLine(Tm.ToString("0.000") & "," & WStrg)
-            Tm = Tm + FHeader.SamplingInterval
-        Next Indx
-        LogFile.Close()
+        ' DataV and DataA must be at least as long as DataP; the file is closed either way.
+        Try
+            For Indx = 0 To DataP.Length - 1
+                WStrg = DataP(Indx).ToString("0.00000") & "," & DataV(Indx).ToString("0.00000") & "," & DataA(Indx).ToString("0.00000")
+                ' Tm starts at 0 and grows by the sampling interval. With 2.0 the rows read 0.000,
+                ' 2.000, 4.000.
+                LogFile.WriteLine(Tm.ToString("0.000") & "," & WStrg)
+                Tm = Tm + FHeader.SamplingInterval
+            Next Indx
+        Finally
+            LogFile.Close()
+        End Try
     End Sub
 
     Public Function GetNowDateString() As String
@@ -311,46 +317,53 @@ Public Class clsFileOps
         If WL > 100 Then
             Return False
         Else
-            ' A file still being written may end before "Begin DATA"; its sample count then does not fit.
-            Do
-                RzStrg = InputFile.ReadLine
-                If Parse(RzStrg, CSV_Data) Then Exit Do
-            Loop Until InputFile.EndOfStream
-            '                  ------------------------------ we need + 1 because to index begins with 0
-            Dim SampleCount As Double = CSV_Data.Duration / CSV_Data.SamplingInterval
-            If Double.IsNaN(SampleCount) OrElse SampleCount < 0 OrElse _
-               SampleCount > InputFile.BaseStream.Length Then
+            Try
+                ' A file still being written may end before "Begin DATA"; its sample count then does not fit.
+                Do
+                    RzStrg = InputFile.ReadLine
+                    If Parse(RzStrg, CSV_Data) Then Exit Do
+                Loop Until InputFile.EndOfStream
+                '                  ------------------------------ we need + 1 because to index begins with 0
+                Dim SampleCount As Double = CSV_Data.Duration / CSV_Data.SamplingInterval
+                If Double.IsNaN(SampleCount) OrElse SampleCount < 0 OrElse _
+                   SampleCount > InputFile.BaseStream.Length Then
+                    InputFile.Close()
+                    InputFile.Dispose()
+                    Return False
+                End If
+                ' CInt rounds to the nearest integer, so 60 / 7 = 8.57 becomes 9.
+                ArySize = CInt(SampleCount)
+                ' ReDim's upper bound is inclusive, so 30 gives 31 slots (indices 0 to 30). This
+                ' matches the sample times 0, 2, ... 60.
+                ReDim P(ArySize), V(ArySize), A(ArySize)
+                X = 0
+                Do While InputFile.EndOfStream = False AndAlso X <= ArySize
+                    ' The appended " ," adds a trailing field to each split row.
+                    RzStrg = InputFile.ReadLine & " ,"
+                    DatRow = RzStrg.Split(",")
+                    If Double.IsNaN(DatRow(1)) = False Then P(X) = Double.Parse(DatRow(1))
+                    If Double.IsNaN(DatRow(2)) = False Then V(X) = Double.Parse(DatRow(2))
+                    If Double.IsNaN(DatRow(3)) = False Then A(X) = Double.Parse(DatRow(3))
+                    X = X + 1
+                Loop
+                InputFile.Close()
+                CSV_Data.DataP = P
+                CSV_Data.DataV = V
+                CSV_Data.DataA = A
+                '                           -------------- XL-zu-Wizard hat das -3 nötig 11.09.2012 
+                If X >= (CSV_Data.Duration / CSV_Data.SamplingInterval) - 3 Then
+                    GetCSVFile = True
+                Else
+                    GetCSVFile = False
+                End If
                 InputFile.Close()
                 InputFile.Dispose()
+            Catch ex As Exception
+                ' A header or data value that does not convert, as in a short or foreign row, fails
+                ' the read, and the file is closed.
+                InputFile.Close()
                 Return False
-            End If
-            ' CInt rounds to the nearest integer, so 60 / 7 = 8.57 becomes 9.
-            ArySize = CInt(SampleCount)
-            ' ReDim's upper bound is inclusive, so 30 gives 31 slots (indices 0 to 30). This
-            ' matches the sample times 0, 2, ... 60.
-            ReDim P(ArySize), V(ArySize), A(ArySize)
-            X = 0
-            Do While InputFile.EndOfStream = False AndAlso X <= ArySize
-                ' The appended " ," adds a trailing field to each split row.
-                RzStrg = InputFile.ReadLine & " ,"
-                DatRow = RzStrg.Split(",")
-                If Double.IsNaN(DatRow(1)) = False Then P(X) = Double.Parse(DatRow(1))
-                If Double.IsNaN(DatRow(2)) = False Then V(X) = Double.Parse(DatRow(2))
-                If Double.IsNaN(DatRow(3)) = False Then A(X) = Double.Parse(DatRow(3))
-                X = X + 1
-            Loop
-            InputFile.Close()
-            CSV_Data.DataP = P
-            CSV_Data.DataV = V
-            CSV_Data.DataA = A
-            '                           -------------- XL-zu-Wizard hat das -3 nötig 11.09.2012 
-            If X >= (CSV_Data.Duration / CSV_Data.SamplingInterval) - 3 Then
-                GetCSVFile = True
-            Else
-                GetCSVFile = False
-            End If
-            InputFile.Close()
-            InputFile.Dispose()
+            End Try
         End If
 
     End Function

@@ -70,8 +70,9 @@ Public Class frmParameters
             txtGearRatio.Text = My.Settings.GearRatio.ToString("0.00000")
             SampleInterval = My.Settings.SampleInterval
             ' SelectedItem only takes a string equal to an item. Example: 10.2 gives "10.20",
-            ' which is in the Device 2 list. With no equal item, nothing is selected.
-            cbSampleInterval.SelectedItem = SampleInterval.ToString("0.00")
+            ' which is in the Device 2 list, and 10 gives " 10" in the other list. With no equal
+            ' item, nothing is selected.
+            cbSampleInterval.SelectedItem = If(My.Settings.Device = 2, SampleInterval.ToString("0.00"), SampleInterval.ToString.PadLeft(3))
 
             txtSmoothPos.Text = My.Settings.SmoothPosition
             txtSmoothVelocity.Text = My.Settings.SmoothVelocity
@@ -484,7 +485,8 @@ Public Class frmParameters
 
         If MR330 Is Nothing Then Exit Sub
 
-        'Gear ratio scaled by 100000
+        'Gear ratio scaled by 100000; a box that does not hold a number (flagged "Bad Entry!") saves nothing
+        If Not Double.TryParse(txtGearRatio.Text, Register) Then Exit Sub
         Register = txtGearRatio.Text * 100000
 
         ' Example: "48.55080" × 100000 gives 4855080.

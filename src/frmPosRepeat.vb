@@ -11,11 +11,13 @@ Public Class frmPosRepeat
         txtLandMarkPos.Focus()
     End Sub
     ''' <summary>
-    ''' Closing is cancelled and the form only hidden, so this instance and its recorded readings
-    ''' survive to be shown again. EXIT goes through here too.
+    ''' A user's close (EXIT too) is cancelled and the form only hidden, so this instance and its
+    ''' recorded readings survive to be shown again. The application's exit, or IsClosing set,
+    ''' closes it.
     ''' </summary>
     Private Sub Display_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         System.Threading.Thread.Sleep(2)
+        If e.CloseReason <> CloseReason.UserClosing Or IsClosing Then Exit Sub
         Me.Visible = False
         e.Cancel = True
 

@@ -279,21 +279,21 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             End Get
         End Property
 
-        ''' <summary>The axis range: Minimum and Maximum where set, else the aligned area's or the data's.</summary>
+        ''' <summary>The axis range: the aligned area's view (it follows that area's zoom), else Minimum and Maximum where set, else the data's.</summary>
         Friend ReadOnly Property RangeMinimum As Double
             Get
-                If Not Double.IsNaN(Minimum) Then Return Minimum
                 Dim aligned = Area.AlignedAxis(Me)
                 If aligned IsNot Nothing Then Return aligned.ScaleView.ViewMinimum
+                If Not Double.IsNaN(Minimum) Then Return Minimum
                 Return Area.DataRange(Me)(0)
             End Get
         End Property
 
         Friend ReadOnly Property RangeMaximum As Double
             Get
-                If Not Double.IsNaN(Maximum) Then Return Maximum
                 Dim aligned = Area.AlignedAxis(Me)
                 If aligned IsNot Nothing Then Return aligned.ScaleView.ViewMaximum
+                If Not Double.IsNaN(Maximum) Then Return Maximum
                 Return Area.DataRange(Me)(1)
             End Get
         End Property

@@ -89,7 +89,7 @@ Module Controller
 
     ''' <summary>The position count at a moment; below zero it wraps to the top of the full range.</summary>
     Private Function PositionAt(ByVal ms As Double) As Long
-        FullCount = CLng(2 ^ Word(&H136) * If(Word(&H137) = 13, 8192, 13950))
+        FullCount = CLng(2 ^ Word(&H136) * If(Word(&H137) = 13, 8192, 16384))
         Dim p = (PositionOffset + Moved(ms)) Mod FullCount
         Return If(p < 0, p + FullCount, p)
     End Function

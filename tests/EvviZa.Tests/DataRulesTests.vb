@@ -34,6 +34,11 @@
             Dim text = File.ReadAllText(Path.Combine(dir, "rec.csv")).Replace("Duration [ms],20", "Duration [ms],200")
             File.WriteAllText(Path.Combine(dir, "short.csv"), text)
             Assert.False(ops.GetCSVFile(Path.Combine(dir, "short.csv"), New Global.EvviZa.clsFileOps.clsCSV_Data))
+            ' So is a file that ends before its "Begin DATA" line, at once.
+            File.WriteAllLines(Path.Combine(dir, "cut.csv"), File.ReadAllLines(Path.Combine(dir, "rec.csv")).Take(5))
+            Dim read = Threading.Tasks.Task.Run(Function() ops.GetCSVFile(Path.Combine(dir, "cut.csv"), New Global.EvviZa.clsFileOps.clsCSV_Data))
+            Assert.True(read.Wait(5000))
+            Assert.False(read.Result)
         End Sub
 
         <Fact>
@@ -48,6 +53,9 @@
             ' The ends repeat the nearest smoothed point.
             Assert.Equal(smooth(2), smooth(0))
             Assert.Equal(smooth(4), smooth(6))
+
+            ' An even Degree takes the next odd row whole, so a constant stays as it is.
+            Assert.All(f.SavgolFilter({5, 5, 5, 5, 5, 5, 5, 5, 5}, 6), Sub(v) Assert.Equal(5.0, v, 9))
 
             Dim copy = f.SavgolFilter(data, 0)
             Assert.Equal(data, copy)

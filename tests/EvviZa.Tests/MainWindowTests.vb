@@ -53,12 +53,12 @@ Public Class MainWindowTests
                          CInt(top + h - (y - a.AxisY.Minimum) / (a.AxisY.Maximum - a.AxisY.Minimum) * h))
     End Function
 
-    ''' <summary>A recording of a smooth move of 100 mm, 1000 samples 2 ms apart, as the program saves them.</summary>
-    Private Function Recording(name As String, Optional duration As Integer = 2000) As String
+    ''' <summary>A recording of a smooth move of 100 mm (or of the given positions by sample), 1000 samples 2 ms apart, as the program saves them.</summary>
+    Private Function Recording(name As String, Optional duration As Integer = 2000, Optional shape As Func(Of Integer, Double) = Nothing) As String
         Dim n = duration \ 2
         Dim p(n - 1), zero(n - 1) As Double
         For i = 0 To n - 1
-            p(i) = If(i < 300, 0, If(i > 700, 100, 50 - 50 * Math.Cos((i - 300) / 400.0 * Math.PI)))
+            p(i) = If(shape IsNot Nothing, shape(i), If(i < 300, 0, If(i > 700, 100, 50 - 50 * Math.Cos((i - 300) / 400.0 * Math.PI))))
         Next
         Settings.Default.LogTime = duration
         Settings.Default.YAxisPosMin = -10
@@ -92,6 +92,20 @@ Public Class MainWindowTests
         Dim scale = 48.523 * Math.PI / 8192
         Assert.Equal(((131000 - 131072) * scale).ToString("0.00"), w.lblPosCntr.Text)
         Assert.Equal(w.pbCPU.Value.ToString.PadLeft(2) & "%", w.lblCPUTime.Text)
+    End Sub
+
+    <Fact>
+    Public Sub AControllerSetToFourteenBitsCountsTurnsOf16384()
+        Controller = New Device("MR330")
+        Dim mr330 As New Global.EvviZa.clsMR330ModBusTalker With {.DeviceAddress = 235}
+        mr330.Initport("/dev/ttyUSB0", 57600)
+        mr330.R137_Resolution = "14"
+        ' Past half the full range of 4 turns of 16384 (262144): a small negative position.
+        mr330.R100_PositionSet = 262000
+        mr330.Close()
+        Dim w = Open(0, controlled:=False)
+        Pump(2500)
+        Assert.Equal(((262000 - 262144) * 48.523 * Math.PI / 16384).ToString("0.00"), w.lblPosCntr.Text)
     End Sub
 
     <Fact>
@@ -199,6 +213,18 @@ Public Class MainWindowTests
         ' 100 mm in a half cosine over 0.8 s peaks at 100 * pi / 2 / 0.8 = 196 mm/s.
         Assert.InRange(velocity.Max(Function(p) p.YValues(0)), 185.0, 197.0)
         Assert.InRange(Double.Parse(w.lblVeloMaxVal.Text), 185.0, 197.0)
+
+        ' The slots past the last full window repeat the last computed value: with an odd DeltaTime the velocity at rest is 0,
+        Settings.Default.DeltaTime = 3
+        w.btnRedraw.PerformClick()
+        Assert.Equal(0.0, w.Chart1.Series("Velocity").Points.Last().YValues(0))
+        ' and with an even one, on a move that goes on to the end (25 t^2 mm, unsmoothed), the acceleration.
+        Import(w, Recording("steady.csv", shape:=Function(i) 25 * (i * 0.002) ^ 2))
+        Settings.Default.DeltaTime = 4 : Settings.Default.SmoothPosition = 1 : Settings.Default.SmoothVelocity = 1 : Settings.Default.SGFilter = 0
+        w.btnRedraw.PerformClick()
+        Dim acceleration = w.Chart1.Series("Acceleration").Points.Select(Function(p) p.YValues(0)).ToArray()
+        Assert.Equal(acceleration(acceleration.Length - 3), acceleration.Last())
+        Settings.Default.DeltaTime = 5 : Settings.Default.SmoothPosition = 20 : Settings.Default.SmoothVelocity = 4 : Settings.Default.SGFilter = 11
     End Sub
 
     <Fact>
@@ -257,6 +283,9 @@ Public Class MainWindowTests
         Dim zoomed = Clipboard.GetText().Split({vbCrLf, vbLf}, StringSplitOptions.None)
         Assert.Equal(whole - 600, zoomed.Length)
         Assert.Contains(zoomed, Function(r) r.StartsWith("600.00" & vbTab))
+        ' The zoomed export starts 600 ms after the recording's start.
+        Dim start = Function(r As String()) Date.Parse(r.First(Function(l) l.StartsWith("Time Start Graph")).Split(vbTab(0))(1))
+        Assert.InRange((start(zoomed) - start(rows)).TotalSeconds, 0.0, 1.0)
     End Sub
 
     <Fact>
@@ -357,6 +386,8 @@ Public Class MainWindowTests
         Assert.Equal(3000, Settings.Default.LogTime)
         Assert.Equal("Lift 7", w.Chart1.Titles(0).Text)
         Assert.Equal(1500.0, w.Chart1.ChartAreas(0).AxisX.Maximum)
+        ' The acceleration's area spans the same samples.
+        Assert.Equal(1500.0, w.Chart1.ChartAreas(1).AxisX.Maximum)
         Assert.StartsWith("3s", w.lblParamValues.Text)
 
         WhenShown(Function(c) TypeOf c.FindForm() Is Global.EvviZa.frmParameters AndAlso c.Visible,
@@ -428,6 +459,11 @@ Public Class MainWindowTests
         Assert.Equal("", r.txtLandMarkPos.Text & r.txtMeanScan.Text)
         r.btnExit.PerformClick()
         Assert.False(r.Visible)
+        Assert.False(r.IsDisposed)
+        ' The application's exit (Application.Exit and Restart) is not refused.
+        Dim closing As New FormClosingEventArgs(CloseReason.ApplicationExitCall, False)
+        GetType(Form).GetMethod("OnFormClosing", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(r, {closing})
+        Assert.False(closing.Cancel)
     End Sub
 
     <Fact>

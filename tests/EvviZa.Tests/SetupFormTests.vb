@@ -29,8 +29,8 @@ Public Class SetupFormTests
         Dim z = OpenZapView()
         Pump(1500)
         Assert.Equal("2048", z.txtPosition.Text)
-        ' 2048 counts at 23 counts a degree (8192 a turn).
-        Assert.Equal(89.04F, z.AGauge1.Value, 2)
+        ' 2048 counts are a quarter of a turn of 8192.
+        Assert.Equal(90.0F, z.AGauge1.Value, 2)
         ' The dial lies above the shapes' container (a lower index is nearer the front).
         Assert.True(z.tbSysInfo.Controls.GetChildIndex(z.AGauge1) < z.tbSysInfo.Controls.GetChildIndex(z.ShapeContainer1))
         Assert.Equal("3", z.txtSysStat.Text)
@@ -47,6 +47,13 @@ Public Class SetupFormTests
 
         z.cbDirection.Checked = Not z.cbDirection.Checked
         Assert.Equal(If(z.cbDirection.Checked, "1", "0"), MR330.R20B_Direction)
+        z.Close()
+
+        ' A resolution reading other than 13 counts 16384 a turn, as the main window does.
+        MR330.R137_Resolution = "12"
+        z = OpenZapView()
+        Pump(1500)
+        Assert.Equal(100 / (16384 / 360.0F), z.AGauge1.Value, 2)
         z.Close()
     End Sub
 
@@ -135,6 +142,12 @@ Public Class SetupFormTests
             Pump(100)
             ' The access code is not typed here: the test opens the calibration itself.
             f.grpBoxCalibrate.Enabled = True
+            ' From the gear ratio box: the length of the count.
+            f.txtGearRatio.Text = "48.6"
+            f.btnCalibrate.PerformClick()
+            Assert.Equal((1000 * Math.PI * 48.6 / 13950).ToString("0.0000"), f.txtActualLength.Text)
+            Assert.Equal("", f.lbltxtError.Text)
+
             f.txtActualLength.Text = "10.934"
             f.btnCalibrate.PerformClick()
             Assert.Equal("1000", f.txtPosition.Text)
@@ -161,6 +174,11 @@ Public Class SetupFormTests
             f.btnSave.PerformClick()
             Assert.Equal("4855080", MR330.R380_USER0)
             Assert.Equal(Color.Green, f.btnSave.BackColor)
+            ' A box that holds no number saves nothing.
+            f.txtGearRatio.Text = "48,x"
+            f.btnSave.PerformClick()
+            Assert.Equal("Bad Entry!", f.lbltxtError.Text)
+            Assert.Equal("4855080", MR330.R380_USER0)
         End Using
     End Sub
 
