@@ -91,7 +91,7 @@ Partial Public Class EvviZa
 
         'Read the file MODE.ext (where ext = 1 for EvviZa, ext = 2 for MR-327). Change the operating modes of the software accordingly.
         'Set title of the form according to operating mode.
-        SetOperatingModes()    'In Utilities.vb
+        SetOperatingModes()    'In EvviZa.Acquisition.vb
         ' Runs a second time after hardware and mode setup because Reload discards unsaved
         ' in-memory changes. The fields are then rebuilt from whatever those steps saved,
         ' including the Save at the end of InitializeHardware.
@@ -106,16 +106,16 @@ Partial Public Class EvviZa
         EnableZooming(True)
 
         'Setup Logo and initial values.
-        DispParamValues()    'In Utilities.vb
+        DispParamValues()    'In EvviZa.MenusAndAnalysis.vb
 
         'Get BasePath of program from Registry
         GetBasePath()
 
         'Setup tooltips
-        AssignTooltips()   'In Utilities.vb
+        AssignTooltips()   'In EvviZa.FilesAndMeasurement.vb
 
         'Prepare to view explorer.
-        PrepareFileViewBox()      'In Utilities.vb
+        PrepareFileViewBox()      'In EvviZa.Acquisition.vb
 
         LogToFile.SetHrdwrTimeIntvl = HrdwrTimeIntvl
         Application.DoEvents()
