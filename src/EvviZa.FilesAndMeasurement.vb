@@ -238,7 +238,7 @@ Partial Public Class EvviZa
 
 #Region "Measurement"
 
-    Private Sub Chart1_CursorPositionChanging(ByVal sender As Object, ByVal e As System.Windows.Forms.DataVisualization.Charting.CursorEventArgs) Handles Chart1.CursorPositionChanged
+    Private Sub Chart1_CursorPositionChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataVisualization.Charting.CursorEventArgs) Handles Chart1.CursorPositionChanged
         SetCursorPosition(e.Axis, e.NewPosition)
         MeasurementVisible(True)
     End Sub
@@ -359,8 +359,8 @@ Partial Public Class EvviZa
         End If
     End Sub
 
-    Private Sub cbWatch_CheckedChanged(sender As Object, e As EventArgs) Handles cbWatch.Click
-        ' This handles Click, not CheckedChanged. Black clears the red warning set when saving.
+    Private Sub cbWatch_Click(sender As Object, e As EventArgs) Handles cbWatch.Click
+        ' Black clears the red warning set when saving.
         Me.FSW1.EnableRaisingEvents = cbWatch.Checked
         cbWatch.ForeColor = Color.Black
 
@@ -380,7 +380,7 @@ Partial Public Class EvviZa
 
     End Sub
 
-    Private Sub lvFiles_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lvFiles.MouseClick
+    Private Sub lvFiles_MouseClick(sender As Object, e As EventArgs) Handles lvFiles.MouseClick
         'get file path
         Dim Path = lvFiles.SelectedItems(0).SubItems(1).Text
         Application.UseWaitCursor = True

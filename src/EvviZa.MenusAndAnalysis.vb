@@ -122,7 +122,7 @@ Partial Public Class EvviZa
     ''' Bound to the Changing event, so the statistics follow the line while it is still being
     ''' dragged. X is a sample index, rounded by CInt.
     ''' </summary>
-    Private Sub Chart1_AnnotationPositionChanged(sender As Object, e As EventArgs) _
+    Private Sub Chart1_AnnotationPositionChanging(sender As Object, e As EventArgs) _
         Handles Chart1.AnnotationPositionChanging
         If TypeOf sender Is VerticalLineAnnotation Then
             ReportPositionStatistics(DataOutput, CInt(AutoStartLine.X), CInt(AutoEndLine.X))

@@ -38,7 +38,7 @@ Public Class ZapView
     ''' Runs on every VisibleChanged, not only once. The connection check comes first, so the tabs
     ''' are disabled even when the form is being hidden.
     ''' </summary>
-    Private Sub Zappy_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
+    Private Sub ZapView_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
 
         If Not MR330.IsConnected Then
             tbMainCtrl.Enabled = False
@@ -249,12 +249,12 @@ Public Class ZapView
 
     End Sub
 
-    Private Sub btngetCounter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetPosCount.Click
+    Private Sub btnGetPosCount_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetPosCount.Click
         txtGetPositionCount.Text = MR330.R001_PositionCount
     End Sub
 
 
-    Private Sub btnSetPosCount_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetPosOffset.Click
+    Private Sub btnSetPosOffset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetPosOffset.Click
         MR330.R100_PositionSet = txtSetPosOffset.Text
     End Sub
 
@@ -290,24 +290,24 @@ Public Class ZapView
         MR330.R205_CurrentScale = txtSetIScale.Text
     End Sub
 
-    Private Sub btnCounterMultiply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetResetValue.Click
+    Private Sub btnGetResetValue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetResetValue.Click
         txtGetResetValue.Text = MR330.R209_ResetValue
     End Sub
-    Private Sub btnSetCtrMultiply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetResetValue.Click
+    Private Sub btnSetResetValue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetResetValue.Click
         MR330.R209_ResetValue = txtSetResetValue.Text
     End Sub
-    Private Sub btnGetSetPoint1ON_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetTurnCounter.Click
+    Private Sub btnGetTurnCounter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetTurnCounter.Click
         txtGetTurnCounter.Text = MR330.R136_MaximumTurns
     End Sub
 
-    Private Sub btnGetSetSetPoint1ON_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetTurnCounter.Click
+    Private Sub btnSetTurnCounter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetTurnCounter.Click
         MR330.R136_MaximumTurns = txtSetTurnCounter.Text
     End Sub
-    Private Sub btnGetSetPoint1OFF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetResolution.Click
+    Private Sub btnGetResolution_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetResolution.Click
         txtGetResolution.Text = MR330.R137_Resolution
     End Sub
 
-    Private Sub btnGetSetSetPoint1OFF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetResolution.Click
+    Private Sub btnSetResolution_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetResolution.Click
         MR330.R137_Resolution = txtSetResolution.Text
     End Sub
 
@@ -412,7 +412,7 @@ Public Class ZapView
 
     End Sub
 
-    Private Sub btnLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRefreshList.Click
+    Private Sub btnRefreshList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRefreshList.Click
 
         MR330.ReadAll(MR330.ListCommands)
 
@@ -522,7 +522,7 @@ Public Class ZapView
     ''' CheckStateChanged also fires when code sets Checked, so the tab click and form closing start
     ''' or stop the test through here.
     ''' </summary>
-    Private Sub cbFTest_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbFTest.CheckStateChanged
+    Private Sub cbFTest_CheckStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbFTest.CheckStateChanged
         If cbFTest.Checked Then
             StartFtest()
         Else

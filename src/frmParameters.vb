@@ -194,7 +194,7 @@ Public Class frmParameters
         Me.Close()
     End Sub
 
-    Private Sub txtLogTime_TextChanged_1(sender As System.Object, e As System.EventArgs) Handles txtLogTime.TextChanged
+    Private Sub txtLogTime_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtLogTime.TextChanged
         Dim parseLogTime As Double
         'if input does not parse then idicate this with an error message and return
         If Double.TryParse(txtLogTime.Text, parseLogTime) = False Then
@@ -207,7 +207,7 @@ Public Class frmParameters
         LogTime = CInt(parseLogTime)
     End Sub
 
-    Private Sub txtGearRatio_TextChanged_1(sender As System.Object, e As System.EventArgs) Handles txtGearRatio.TextChanged
+    Private Sub txtGearRatio_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtGearRatio.TextChanged
 
         Dim parsedValue As Double
 
@@ -325,7 +325,7 @@ Public Class frmParameters
     ''' This runs on Leave, so rewriting the text does not re-enter it. Example: "3.7" shows "4"
     ''' while YPosMin keeps 3.7. A value outside -180..15 sets 0 but leaves the text as typed.
     ''' </summary>
-    Private Sub txtYPosMin_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtYPosMin.Leave
+    Private Sub txtYPosMin_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtYPosMin.Leave
         Dim parseValue As Double
 
         If Double.TryParse(txtYPosMin.Text, parseValue) = False Then Exit Sub
@@ -342,7 +342,7 @@ Public Class frmParameters
     ''' <summary>
     ''' The allowed range is 0..180, with the same rounding and fallback as the minimum box.
     ''' </summary>
-    Private Sub txtYPosMax_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtYPosMax.Leave
+    Private Sub txtYPosMax_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtYPosMax.Leave
         Dim parseValue As Double
 
         If Double.TryParse(txtYPosMax.Text, parseValue) = False Then Exit Sub
@@ -358,7 +358,7 @@ Public Class frmParameters
         CheckScaleInput(txtYPosMin.Text, txtYPosMax.Text)
     End Sub
 
-    Private Sub rbModeSimulator_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbModeSimulator.CheckedChanged, rbModeAnalyzer.CheckedChanged, rbModeAnalyzer.CheckedChanged
+    Private Sub rbMode_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbModeSimulator.CheckedChanged, rbModeAnalyzer.CheckedChanged
         If rbModeNormal.Checked Then
             My.Settings.Mode = 0
         ElseIf rbModeAnalyzer.Checked Then
@@ -378,7 +378,7 @@ Public Class frmParameters
     ''' Only the text is normalised here. The axis value reaches the settings through the text at
     ''' OK.
     ''' </summary>
-    Private Sub txtYVelocMin_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtYVeloMin.Leave
+    Private Sub txtYVeloMin_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtYVeloMin.Leave
         Dim parseValue As Double
 
         If Double.TryParse(txtYVeloMin.Text, parseValue) = False Then Exit Sub
@@ -389,7 +389,7 @@ Public Class frmParameters
         CheckScaleInput(txtYVeloMin.Text, txtYVeloMax.Text)
     End Sub
 
-    Private Sub txtYVelocMax_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtYVeloMax.Leave
+    Private Sub txtYVeloMax_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtYVeloMax.Leave
         Dim parseValue As Double
 
         If Double.TryParse(txtYVeloMax.Text, parseValue) = False Then Exit Sub
@@ -400,7 +400,7 @@ Public Class frmParameters
         CheckScaleInput(txtYVeloMin.Text, txtYVeloMax.Text)
     End Sub
 
-    Private Sub txtYAccelMin_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtYAccelMin.Leave
+    Private Sub txtYAccelMin_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtYAccelMin.Leave
         Dim parseValue As Double
 
         If Double.TryParse(txtYAccelMin.Text, parseValue) = False Then Exit Sub
@@ -411,7 +411,7 @@ Public Class frmParameters
         CheckScaleInput(txtYAccelMin.Text, txtYAccelMax.Text)
     End Sub
 
-    Private Sub txtYAccelMax_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtYAccelMax.Leave
+    Private Sub txtYAccelMax_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtYAccelMax.Leave
         Dim parseValue As Double
 
         If Double.TryParse(txtYAccelMax.Text, parseValue) = False Then Exit Sub
@@ -445,7 +445,7 @@ Public Class frmParameters
 
     End Sub
 
-    Private Sub txtSmoothing_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSmoothPos.TextChanged
+    Private Sub txtSmoothPos_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSmoothPos.TextChanged
         Dim parseValue As Integer
 
         ' In-range values are rewritten in canonical form, for example "007" becomes "7".
@@ -546,7 +546,7 @@ Public Class frmParameters
 
     End Sub
 
-    Private Sub txtSGFilter_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSGFilter.Leave
+    Private Sub txtSGFilter_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSGFilter.Leave
         Dim parseValue As Integer
         Dim Modulo As Integer
 

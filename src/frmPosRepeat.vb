@@ -5,7 +5,7 @@ Public Class frmPosRepeat
 
 #Region " Windows Form Designer generated code "
 
-    Private Sub frmDisplay_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPosRepeat_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         txtLandMarkPos.Clear()
 
         txtLandMarkPos.Focus()
@@ -15,7 +15,7 @@ Public Class frmPosRepeat
     ''' recorded readings survive to be shown again. The application's exit, or IsClosing set,
     ''' closes it.
     ''' </summary>
-    Private Sub Display_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmPosRepeat_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         System.Threading.Thread.Sleep(2)
         If e.CloseReason <> CloseReason.UserClosing Or IsClosing Then Exit Sub
         Me.Visible = False
