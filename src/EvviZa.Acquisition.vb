@@ -24,8 +24,8 @@ Partial Public Class EvviZa
     Private pdf As frmPDFReader
 
     Private Sub InitMR330()
-        Dim Mode As Integer
-        Dim Version As Double
+        Dim Resolution As Integer
+        Dim GearRatio As Double
         Dim MxNumTurns As Int32
 
         'creatintailizes the MR330 instance and set its ports and controller address
@@ -88,15 +88,15 @@ Partial Public Class EvviZa
             LogToFile.FirmwareVersion = FirmwareVersion
             ' Unlike the model check above, this does not exit. The register reads below still
             ' run.
-            If MR330.Verion_Level < 1100 Then
+            If MR330.Version_Level < 1100 Then
                 MsgBox("This Version MR330 Controller V:" + LogToFile.FirmwareVersion + " will not function with" + vbCrLf _
                          + "HRS-Monitor, please upgrade to Version 1.14 or higher.", , "Incompatible Controller")
                 MR330.IsConnected = False
                 My.Settings.Device = 0
             End If
             MxNumTurns = MR330.R136_MaximumTurns
-            Mode = MR330.R137_Resolution
-            If Mode = 13 Then
+            Resolution = MR330.R137_Resolution
+            If Resolution = 13 Then
                 EncoderResolution = 8192 '(** WARNING ** The MR330 is set for 8192, not 16384.)
             Else
                 EncoderResolution = 16384
@@ -108,15 +108,15 @@ Partial Public Class EvviZa
             AbsoluteCountHalf = AbsoluteFullCount / 2
 
             ' Firmware below 1106 keeps the gear ratio in a different register.
-            If MR330.Verion_Level < 1106 Then
-                Version = MR330.R230_SetPoint1_ON
+            If MR330.Version_Level < 1106 Then
+                GearRatio = MR330.R230_SetPoint1_ON
             Else
-                Version = MR330.R38C_USER3
+                GearRatio = MR330.R38C_USER3
             End If
             ' The gear ratio is stored times 10000. Only 480000 to 490000, that is 48.0 to 49.0,
             ' replaces the saved ratio. For example, 485000 becomes 48.5.
-            If Version >= 480000 And Version <= 490000 Then
-                My.Settings.GearRatio = Version / 10000
+            If GearRatio >= 480000 And GearRatio <= 490000 Then
+                My.Settings.GearRatio = GearRatio / 10000
                 ScaleFactor = GetScalefactor(My.Settings.GearRatio)
             End If
             ScaleFactor = GetScalefactor(My.Settings.GearRatio)

@@ -326,8 +326,8 @@ Partial Public Class EvviZa
                            ByVal seriesY1 As Series, ByVal seriesY2 As Series)
         ' Create another ChartArea and align it with area
         ' and make its inner part equal to inner part of area:
-        Dim c2Array As ChartArea = chart.ChartAreas.Add("ChartArea2")
-        With c2Array
+        Dim area2 As ChartArea = chart.ChartAreas.Add("ChartArea2")
+        With area2
             .BackColor = Color.Transparent
             .BorderColor = Color.Transparent
             .Position.FromRectangleF(area.Position.ToRectangleF)
@@ -446,31 +446,30 @@ Partial Public Class EvviZa
             .AxisX.MajorGrid.Interval = .AxisX.Interval
             .AxisX.MajorTickMark.Interval = .AxisX.MajorGrid.Interval
 
-            Dim d1, d4, d5 As Double
+            Dim LabelPosition, Interval As Double
 
-            d5 = .AxisX.Interval
-            d4 = .AxisX.Interval
+            Interval = .AxisX.Interval
 
-            ' When one grid step covers under 1000 (d4 * SampleInterval), labels get one decimal;
-            ' otherwise whole numbers.
-            If d4 * SampleInterval < 1000 Then
+            ' When one grid step covers under 1000 (Interval * SampleInterval), labels get one
+            ' decimal; otherwise whole numbers.
+            If Interval * SampleInterval < 1000 Then
                 LabelStr = "0.0"
             Else
                 LabelStr = "0"
             End If
 
             .AxisX.CustomLabels.Clear()
-            d1 = .AxisX.ScaleView.ViewMinimum
+            LabelPosition = .AxisX.ScaleView.ViewMinimum
             For x = 0 To 10
                 Dim LabelVal As Double
                 Dim TimeVal As String
-                LabelVal = (d1 * SampleInterval / 1000)
+                LabelVal = (LabelPosition * SampleInterval / 1000)
                 TimeVal = (LabelVal).ToString(LabelStr)
-                ' Each custom label spans one interval either side of d1, so its text is centred
-                ' on the grid line at d1.
-                .AxisX.CustomLabels.Add(d1 - d5, _
-                                   d1 + d5, TimeVal)
-                d1 += d4
+                ' Each custom label spans one interval either side of LabelPosition, so its text
+                ' is centred on the grid line at LabelPosition.
+                .AxisX.CustomLabels.Add(LabelPosition - Interval, _
+                                   LabelPosition + Interval, TimeVal)
+                LabelPosition += Interval
             Next x
         End With
 

@@ -455,12 +455,12 @@ Partial Public Class EvviZa
         OpenFileDialog1.CheckPathExists = True
         OpenFileDialog1.FileName = My.Settings.FilePrefix
         OpenFileDialog1.Filter = "CSV File (*.csv)|*.csv"
-        Dim AllFiles As String
+        Dim FileName As String
         Dim files() As String
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
             files = OpenFileDialog1.FileNames
-            For Each AllFiles In files
-                AddFileToViewBox(AllFiles)
+            For Each FileName In files
+                AddFileToViewBox(FileName)
             Next
         End If
     End Sub

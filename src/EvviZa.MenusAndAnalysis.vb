@@ -342,7 +342,7 @@ Partial Public Class EvviZa
             System.Threading.Thread.Sleep(50)
             frmZappy = New Zappy
             frmZappy.ComPort = MR330.ComPortName
-            frmZappy.Baudrare = MR330.Baudrate
+            frmZappy.Baudrate = MR330.Baudrate
             frmZappy.ShowDialog()
             Application.DoEvents()
             System.Threading.Thread.Sleep(50)
@@ -358,7 +358,7 @@ Partial Public Class EvviZa
     Private Sub tsmnuGrabData_Click(ByVal sender As Object, ByVal e As EventArgs) _
         Handles tsmnuGrabData.Click
         Dim strWriteCSV As IO.StringWriter = New IO.StringWriter
-        Dim StartIndex, EndIndex, i, l As Integer
+        Dim StartIndex, EndIndex, i, PointCount As Integer
         Dim Area As ChartArea
         Dim TText As String
         Dim Tchar As String
@@ -400,7 +400,7 @@ Partial Public Class EvviZa
             ViewMax = Area.AxisX.Maximum
             LogTimeStart = 0
         End If
-        l = ViewMax - StartIndex
+        PointCount = ViewMax - StartIndex
         T_d = New System.TimeSpan(0, 0, 0, 0, LogTimeStart - 0)
         OrigTime = OrigTime.Add(T_d)
 
@@ -422,7 +422,7 @@ Partial Public Class EvviZa
         ProgressBar.lblDatapoints.Text = "Processing " & (ViewMax - StartIndex).ToString & "Data Points"
 
         ' The progress window is shown only for more than 10000 points.
-        If l > 10000 Then
+        If PointCount > 10000 Then
             ProgressBar.Show()
         End If
         Application.DoEvents()

@@ -32,8 +32,8 @@ Partial Public Class EvviZa
         CalculateAndDrawGraph()
     End Sub
 
-    Private Sub MR330_AckNack(ByVal AckstrgStrg As String, ByVal Errnum As Integer) Handles MR330.AckNack
-        lblErrorString.Text = AckstrgStrg
+    Private Sub MR330_AckNack(ByVal AckStrg As String, ByVal Errnum As Integer) Handles MR330.AckNack
+        lblErrorString.Text = AckStrg
     End Sub
 
     Private Sub MR330_ReceiveString(ByVal SerialStrg As String) Handles MR330.ReceiveString

@@ -456,7 +456,7 @@ Public Class ZapView
 
         DiagRep.SetMR330 = MR330
 
-        DiagRep.DiagosticReport()
+        DiagRep.DiagnosticReport()
 
         DiagRep = Nothing
 

@@ -11,7 +11,7 @@ Imports System.IO.Ports
 Public Class Zappy
 
     Public ComPort As String = "COM1"
-    Public Baudrare As Integer = 9600
+    Public Baudrate As Integer = 9600
 
     Private Port As SerialPort
     Private Table As DataTable
@@ -32,7 +32,7 @@ Public Class Zappy
     Private Sub Zappy_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Table = New clsCommandList().GetCmdTable
         Try
-            Port = New SerialPort(ComPort, Baudrare) With {.ReadTimeout = 500, .NewLine = vbLf}
+            Port = New SerialPort(ComPort, Baudrate) With {.ReadTimeout = 500, .NewLine = vbLf}
             Port.Open()
             For Each row As DataRow In Table.Rows
                 Dim value = Exchange("R " & CStr(row("Register")))

@@ -48,7 +48,7 @@ Public Class clsCommandList
             Dim cnt As Integer
 
             myCmdDef(0) = New clsCmdDefinition
-            myCmdDef(0).Paramter = "Device Name"
+            myCmdDef(0).Parameter = "Device Name"
             ' Register is kept as text because some identifiers contain letters, such as "1A".
             ' CStr(16) and the literal "16" give the same string.
             myCmdDef(0).Register = CStr(16)
@@ -63,7 +63,7 @@ Public Class clsCommandList
             myCmdDef(0).Version = 0.1
 
             myCmdDef(1) = New clsCmdDefinition
-            myCmdDef(1).Paramter = "Firmware Version"
+            myCmdDef(1).Parameter = "Firmware Version"
             myCmdDef(1).Register = CStr(17)
             myCmdDef(1).Mode = cmdMode.Read_Only
             myCmdDef(1).Unit = "-"
@@ -74,7 +74,7 @@ Public Class clsCommandList
             myCmdDef(1).Version = 0.1
 
             myCmdDef(2) = New clsCmdDefinition
-            myCmdDef(2).Paramter = "Serial Number"
+            myCmdDef(2).Parameter = "Serial Number"
             myCmdDef(2).Register = CStr(18)
             ' The serial number becomes writable only when this environment variable matches. The
             ' check runs once, when the table is built, so setting the variable later does not
@@ -93,7 +93,7 @@ Public Class clsCommandList
             myCmdDef(2).Version = 0.1
 
             myCmdDef(3) = New clsCmdDefinition
-            myCmdDef(3).Paramter = "Address"
+            myCmdDef(3).Parameter = "Address"
             myCmdDef(3).Register = CStr(12)
             myCmdDef(3).Mode = cmdMode.Read_Write
             myCmdDef(3).Unit = "byte"
@@ -104,7 +104,7 @@ Public Class clsCommandList
             myCmdDef(3).Version = 0.1
 
             myCmdDef(4) = New clsCmdDefinition
-            myCmdDef(4).Paramter = "Resolution"
+            myCmdDef(4).Parameter = "Resolution"
             myCmdDef(4).Register = CStr(10)
             myCmdDef(4).Mode = cmdMode.Read_Write
             myCmdDef(4).Unit = "counts"
@@ -115,7 +115,7 @@ Public Class clsCommandList
             myCmdDef(4).Version = 0.1
 
             myCmdDef(5) = New clsCmdDefinition
-            myCmdDef(5).Paramter = "Cal Interval"
+            myCmdDef(5).Parameter = "Cal Interval"
             myCmdDef(5).Register = CStr(11)
             myCmdDef(5).Mode = cmdMode.Read_Write
             myCmdDef(5).Unit = "3s step"
@@ -126,7 +126,7 @@ Public Class clsCommandList
             myCmdDef(5).Version = 0.1
 
             myCmdDef(6) = New clsCmdDefinition
-            myCmdDef(6).Paramter = "Duty Cycle Adjust"
+            myCmdDef(6).Parameter = "Duty Cycle Adjust"
             myCmdDef(6).Register = "1A"
             myCmdDef(6).Mode = cmdMode.Read_Write
             myCmdDef(6).Unit = " - "
@@ -137,7 +137,7 @@ Public Class clsCommandList
             myCmdDef(6).Version = 1.21
 
             myCmdDef(7) = New clsCmdDefinition
-            myCmdDef(7).Paramter = "Divider"
+            myCmdDef(7).Parameter = "Divider"
             myCmdDef(7).Register = CStr(21)
             myCmdDef(7).Mode = cmdMode.Read_Write
             myCmdDef(7).Unit = "counts"
@@ -148,7 +148,7 @@ Public Class clsCommandList
             myCmdDef(7).Version = 0.1
 
             myCmdDef(8) = New clsCmdDefinition
-            myCmdDef(8).Paramter = "Voltage Mode"
+            myCmdDef(8).Parameter = "Voltage Mode"
             myCmdDef(8).Register = CStr(23)
             myCmdDef(8).Mode = cmdMode.Read_Write
             myCmdDef(8).Unit = "-"
@@ -159,7 +159,7 @@ Public Class clsCommandList
             myCmdDef(8).Version = 0.1
 
             myCmdDef(9) = New clsCmdDefinition
-            myCmdDef(9).Paramter = "Voltage Scale"
+            myCmdDef(9).Parameter = "Voltage Scale"
             myCmdDef(9).Register = CStr(24)
             myCmdDef(9).Mode = cmdMode.Read_Write
             myCmdDef(9).Unit = "RPM"
@@ -170,7 +170,7 @@ Public Class clsCommandList
             myCmdDef(9).Version = 0.1
 
             myCmdDef(10) = New clsCmdDefinition
-            myCmdDef(10).Paramter = "Voltage Filter"
+            myCmdDef(10).Parameter = "Voltage Filter"
             myCmdDef(10).Register = CStr(25)
             myCmdDef(10).Mode = cmdMode.Read_Write
             myCmdDef(10).Unit = "ms"
@@ -181,7 +181,7 @@ Public Class clsCommandList
             myCmdDef(10).Version = 0.1
 
             myCmdDef(11) = New clsCmdDefinition
-            myCmdDef(11).Paramter = "Current Mode"
+            myCmdDef(11).Parameter = "Current Mode"
             myCmdDef(11).Register = CStr(26)
             myCmdDef(11).Mode = cmdMode.Read_Write
             myCmdDef(11).Unit = "-"
@@ -192,7 +192,7 @@ Public Class clsCommandList
             myCmdDef(11).Version = 0.1
 
             myCmdDef(12) = New clsCmdDefinition
-            myCmdDef(12).Paramter = "Current Scale"
+            myCmdDef(12).Parameter = "Current Scale"
             myCmdDef(12).Register = CStr(27)
             myCmdDef(12).Mode = cmdMode.Read_Write
             myCmdDef(12).Unit = "RPM"
@@ -203,7 +203,7 @@ Public Class clsCommandList
             myCmdDef(12).Version = 0.1
 
             myCmdDef(13) = New clsCmdDefinition
-            myCmdDef(13).Paramter = "Current Filter"
+            myCmdDef(13).Parameter = "Current Filter"
             myCmdDef(13).Register = CStr(28)
             myCmdDef(13).Mode = cmdMode.Read_Write
             myCmdDef(13).Unit = "ms"
@@ -215,7 +215,7 @@ Public Class clsCommandList
 
 
             myCmdDef(14) = New clsCmdDefinition
-            myCmdDef(14).Paramter = "Pos. Reset Mode"
+            myCmdDef(14).Parameter = "Pos. Reset Mode"
             myCmdDef(14).Register = "29"
             myCmdDef(14).Mode = cmdMode.Read_Write
             myCmdDef(14).Unit = "-"
@@ -226,7 +226,7 @@ Public Class clsCommandList
             myCmdDef(14).Version = 0.6
 
             myCmdDef(15) = New clsCmdDefinition
-            myCmdDef(15).Paramter = "Quad Multiplier"
+            myCmdDef(15).Parameter = "Quad Multiplier"
             myCmdDef(15).Register = "2A"
             myCmdDef(15).Mode = cmdMode.Read_Write
             myCmdDef(15).Unit = "-"
@@ -237,7 +237,7 @@ Public Class clsCommandList
             myCmdDef(15).Version = 0.6
 
             myCmdDef(16) = New clsCmdDefinition
-            myCmdDef(16).Paramter = "Direction"
+            myCmdDef(16).Parameter = "Direction"
             myCmdDef(16).Register = "2B"
             myCmdDef(16).Mode = cmdMode.Read_Write
             myCmdDef(16).Unit = "-"
@@ -248,7 +248,7 @@ Public Class clsCommandList
             myCmdDef(16).Version = 0.69
 
             myCmdDef(17) = New clsCmdDefinition
-            myCmdDef(17).Paramter = "Hrdwr Reset Point"
+            myCmdDef(17).Parameter = "Hrdwr Reset Point"
             myCmdDef(17).Register = "2C"
             myCmdDef(17).Mode = cmdMode.Read_Write
             myCmdDef(17).Unit = "counts"
@@ -259,7 +259,7 @@ Public Class clsCommandList
             myCmdDef(17).Version = 1.18
 
             myCmdDef(18) = New clsCmdDefinition
-            myCmdDef(18).Paramter = "Reset on Count"
+            myCmdDef(18).Parameter = "Reset on Count"
             myCmdDef(18).Register = "2D"
             myCmdDef(18).Mode = cmdMode.Read_Write
             myCmdDef(18).Unit = "counts"
@@ -295,7 +295,7 @@ Public Class clsCommandList
             ' a column shifts every index after it and puts values in the wrong field.
             For cnt = 0 To myCmdDef.Length - 1
                 myrow = cmdTable.NewRow()
-                myrow(0) = myCmdDef(cnt).Paramter
+                myrow(0) = myCmdDef(cnt).Parameter
                 myrow(1) = myCmdDef(cnt).Register
                 myrow(2) = myCmdDef(cnt).Mode
                 myrow(3) = myCmdDef(cnt).pType
@@ -332,7 +332,7 @@ Public Class clsCommandList
     ''' into the table, and it is not exposed outside this class.
     ''' </summary>
     Private Class clsCmdDefinition
-            Public Paramter As String
+            Public Parameter As String
             Public Register As String
             Public Mode As cmdMode
             Public Unit As String

@@ -32,7 +32,7 @@ Public Class clsDiagnosticReport
     ''' 
     ''' </summary>
     ''' <remarks></remarks>
-    Public Sub DiagosticReport()
+    Public Sub DiagnosticReport()
         Dim CMD As clsMR330ModBusTalker.clsCommands
 
         Dim SER_NUM As String

@@ -80,7 +80,7 @@ Public Class clsFileOps
     End Property
 
 
-    Public Property Filenam() As String
+    Public Property Filename() As String
         Get
             Return myFileName
         End Get

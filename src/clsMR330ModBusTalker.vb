@@ -415,7 +415,7 @@ Public Class clsMR330ModBusTalker
             Return CInt(Math.Round(Val(R404_Version) * 1000))
         End Get
     End Property
-    Public ReadOnly Property Verion_Level As Integer
+    Public ReadOnly Property Version_Level As Integer
         Get
             Return R404_Version_Int
         End Get

@@ -8,7 +8,7 @@ Public Class Mr320AndHelpTests
     <Fact>
     Public Sub ZappyReadsWritesInRangeValuesAndRefusesOthers()
         Using New Device("MR320")
-            Using z As New Global.EvviZa.Zappy With {.ComPort = "/dev/ttyUSB0", .Baudrare = 9600}
+            Using z As New Global.EvviZa.Zappy With {.ComPort = "/dev/ttyUSB0", .Baudrate = 9600}
                 z.Show()
                 Pump(100)
                 Assert.Equal("MR320 PM", Row(z, "16").Cells("Value").Value)
@@ -24,7 +24,7 @@ Public Class Mr320AndHelpTests
                 Assert.Equal("60", Row(z, "1A").Cells("Value").Value)
                 Assert.Null(DirectCast(z.dgvParameters.DataSource, DataTable).GetChanges())
             End Using
-            Using z As New Global.EvviZa.Zappy With {.ComPort = "/dev/ttyUSB0", .Baudrare = 9600}
+            Using z As New Global.EvviZa.Zappy With {.ComPort = "/dev/ttyUSB0", .Baudrate = 9600}
                 z.Show()
                 Pump(100)
                 Assert.Equal("5", Row(z, "21").Cells("Value").Value)

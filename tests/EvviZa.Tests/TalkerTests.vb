@@ -14,7 +14,7 @@ Public Class TalkerTests
             Assert.True(mr330.IsConnected)
             Assert.Equal("/dev/ttyUSB0", mr330.ComPortName)
             Assert.Equal("MR330", mr330.R400_DeviceName.Substring(0, 5))
-            Assert.True(mr330.Verion_Level >= 1106)
+            Assert.True(mr330.Version_Level >= 1106)
 
             mr330.R380_USER0 = "4855080"
             Assert.Equal("4855080", mr330.R380_USER0)
