@@ -60,8 +60,8 @@ Partial Public Class EvviZa
                 My.Settings.Comport = MR330.ComPortName
                 My.Settings.Save()
             Else
-                My.Settings.Mode = 1
-                My.Settings.Mode = 0
+                My.Settings.Mode = OpMode.Analyzer
+                My.Settings.Mode = OpMode.Normal
                 My.Settings.Save()
             End If
         End If
@@ -74,7 +74,7 @@ Partial Public Class EvviZa
                        + " Model: " + lblDevice.Text + " connected to the PC." + vbCrLf _
                          + "Please select desired unit after pressing OK", , "Incompatible Controller")
                 MR330.IsConnected = False
-                My.Settings.Device = 0
+                My.Settings.Device = Devices.None
                 Exit Sub
             End If
 
@@ -83,7 +83,7 @@ Partial Public Class EvviZa
 
             LogToFile.Model = MR330.R400_DeviceName
             LogToFile.SerialNumber = MR330.R408_SerialNumber
-            My.Settings.Device = MR330.eDeviceType.MR330
+            My.Settings.Device = Devices.MR330
             Dim FirmwareVersion As String = MR330.R404_Version
             LogToFile.FirmwareVersion = FirmwareVersion
             ' Unlike the model check above, this does not exit. The register reads below still
@@ -92,7 +92,7 @@ Partial Public Class EvviZa
                 MsgBox("This Version MR330 Controller V:" + LogToFile.FirmwareVersion + " will not function with" + vbCrLf _
                          + "HRS-Monitor, please upgrade to Version 1.14 or higher.", , "Incompatible Controller")
                 MR330.IsConnected = False
-                My.Settings.Device = 0
+                My.Settings.Device = Devices.None
             End If
             MxNumTurns = MR330.R136_MaximumTurns
             Resolution = MR330.R137_Resolution
@@ -159,8 +159,8 @@ Partial Public Class EvviZa
                 My.Settings.Comport = MR330.ComPortName
                 My.Settings.Save()
             Else
-                My.Settings.Mode = 1
-                My.Settings.Mode = 0
+                My.Settings.Mode = OpMode.Analyzer
+                My.Settings.Mode = OpMode.Normal
                 My.Settings.Save()
             End If
         End If
@@ -168,13 +168,13 @@ Partial Public Class EvviZa
         If MR330.IsConnected Then
             FirmwareVersion = MR330.R404_Version
             lblDevice.Text = MR330.R400_DeviceName
-            My.Settings.Device = MR330.eDeviceType.MR320
+            My.Settings.Device = Devices.MR320
             If Not (lblDevice.Text.Substring(0, 5) = "MR320") Then
                 MsgBox("You have selected the MR320 but the sytem found" + vbCrLf _
                        + " Model: " + lblDevice.Text + " connected to the PC." + vbCrLf _
                          + "Please select desired unit after pressing OK", , "Incompatible Controller")
                 MR330.IsConnected = False
-                My.Settings.Device = 0
+                My.Settings.Device = Devices.None
                 Exit Sub
             End If
 
@@ -186,7 +186,7 @@ Partial Public Class EvviZa
                 MsgBox("This Version MR320 Controller V:" + LogToFile.FirmwareVersion + " will not function with" + vbCrLf _
                          + "HRS-Monitor, please upgrade to Version 2.11 or higher.", , "Incompatible Controller")
                 MR330.IsConnected = False
-                My.Settings.Device = 0
+                My.Settings.Device = Devices.None
             End If
             HrdwrTimeIntvl = 1.0
         End If
@@ -197,7 +197,7 @@ Partial Public Class EvviZa
         Select Case My.Settings.Mode
             ' This case reads controller registers, so MR330 must already be initialized and
             ' connected. A mode of 2 matches no case and changes nothing.
-            Case 0
+            Case OpMode.Normal
                 Dim FirmwareVersion As String
                 'device = mr330 or mr320
                 SetMenusModeNormal()
@@ -213,7 +213,7 @@ Partial Public Class EvviZa
                 LogToFile.SerialNumber = MR330.R408_SerialNumber
                 LogToFile.FirmwareVersion = FirmwareVersion
 
-            Case 1
+            Case OpMode.Analyzer
                 '' Mode is Analyzer
                 Simulate = True
                 lblDevice.Text = "Data Analyzer"
@@ -225,7 +225,7 @@ Partial Public Class EvviZa
                 btnFileDelete.Visible = True
                 btnGetFiles.Visible = True
                 SetMenusAnalyzer()
-            Case 3
+            Case OpMode.Simulate
                 '' Mode is Simulate
                 lblDevice.Text = "Simulate"
                 LogToFile.Model = "Simulation"
@@ -318,7 +318,7 @@ Partial Public Class EvviZa
                 If Simulate Then
                     SimTimer.Stop()
                 Else
-                    If My.Settings.Mode = 0 Then
+                    If My.Settings.Mode = OpMode.Normal Then
                         ' Streaming is turned off and saved to EEPROM only for hardware mode.
                         MR330.R238_SetTalker = 0
                         MR330.FC52_SaveEEPROM()
@@ -385,7 +385,7 @@ Partial Public Class EvviZa
                 ' = 268. Divisors of 256 or more would overlap that bit.
                 MR330.R238_SetTalker = CInt(SampleInterval / HrdwrTimeIntvl) Or 256
                 ' Starting on real hardware forces the saved mode back to hardware.
-                My.Settings.Mode = 0
+                My.Settings.Mode = OpMode.Normal
             End If
         Else
             Me.timerDisplay.Stop()

@@ -71,7 +71,7 @@ Partial Public Class EvviZa
     ''' picked up by FSW1 as a new recording.
     ''' </summary>
     Private Sub mnuSaveCSVFile_Click(sender As Object, e As EventArgs) Handles mnuSaveCSVFile.Click
-        If My.Settings.Mode = 1 Or My.Settings.Mode = 3 Then
+        If My.Settings.Mode = OpMode.Analyzer Or My.Settings.Mode = OpMode.Simulate Then
             cbWatch.Checked = False
             cbWatch.ForeColor = Color.Red
             FSW1.EnableRaisingEvents = False
@@ -86,7 +86,7 @@ Partial Public Class EvviZa
             Packet.Path = Path.GetDirectoryName(SaveFileDialog1.FileName)
             LogToFile.SaveMeasurements(Packet.Filename, Packet.Path, DataOutput, DataVelo, DataAccel, LogTime, Now)
             ' With watching off, the saved file is added to the list here instead.
-            If My.Settings.Mode = 1 Then AddFileToViewBox(Packet.Path & "/" & Packet.Filename)
+            If My.Settings.Mode = OpMode.Analyzer Then AddFileToViewBox(Packet.Path & "/" & Packet.Filename)
         Else
             SaveData(Now)
         End If

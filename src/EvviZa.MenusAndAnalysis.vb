@@ -198,7 +198,7 @@ Partial Public Class EvviZa
             PathFile = LogFilePath
         End If
 
-        If My.Settings.Mode = 1 Then
+        If My.Settings.Mode = OpMode.Analyzer Then
             lblFilePath.Text = "Path Watched:  " & PathFile
         Else
             lblFilePath.Text = "Log File Path:  " & PathFile
@@ -331,11 +331,11 @@ Partial Public Class EvviZa
         timerDisplay.Stop()
         System.Threading.Thread.Sleep(100)
 
-        If My.Settings.Device = 2 Then
+        If My.Settings.Device = Devices.MR330 Then
             frmZapper = New ZapView()
             frmZapper.MR330 = MR330
             frmZapper.ShowDialog()
-        ElseIf My.Settings.Device = 1 Then
+        ElseIf My.Settings.Device = Devices.MR320 Then
             ' The port is closed so the setup dialog can open the same COM port at the same rate,
             ' and it is reopened afterwards.
             MR330.Close()
@@ -554,7 +554,7 @@ Partial Public Class EvviZa
 
         ' In mode 1 the user must pick a target file first; cancelling skips all processing and
         ' saving.
-        If My.Settings.Mode = 1 Then
+        If My.Settings.Mode = OpMode.Analyzer Then
             SaveFileDialog1.InitialDirectory = My.Settings.LogFilePath
             SaveFileDialog1.Filter = "Comma Delimited File File (*.csv)|*.csv"
             SaveFileDialog1.AddExtension = True

@@ -121,7 +121,7 @@ Partial Public Class EvviZa
         Application.DoEvents()
 
         ' The 2-second display refresh runs only when connected hardware is in use.
-        If My.Settings.Mode = 0 Then
+        If My.Settings.Mode = OpMode.Normal Then
             timerDisplay.Interval = 2000
             timerDisplay.Start()
         End If
@@ -166,13 +166,13 @@ Partial Public Class EvviZa
     Private Sub InitializeHardware()
         ' Only Mode 0 uses hardware. Other modes skip detection and the connection dialog
         ' entirely.
-        If My.Settings.Mode <> 0 Then Exit Sub
+        If My.Settings.Mode <> OpMode.Normal Then Exit Sub
         ' A Device of 0 counts as unset and defaults to 1, so the first attempt goes to InitMR320.
-        If My.Settings.Device = 0 Then My.Settings.Device = 1
+        If My.Settings.Device = Devices.None Then My.Settings.Device = Devices.MR320
         Do
-            If My.Settings.Device = 1 Then
+            If My.Settings.Device = Devices.MR320 Then
                 InitMR320()
-            ElseIf My.Settings.Device = 2 Then
+            ElseIf My.Settings.Device = Devices.MR330 Then
                 InitMR330()
             End If
 
@@ -187,7 +187,7 @@ Partial Public Class EvviZa
                 End If
 
             End If
-        Loop Until MR330.IsConnected Or My.Settings.Device = 0
+        Loop Until MR330.IsConnected Or My.Settings.Device = Devices.None
         ' Saves the device choice that ended the loop, so the next start tries it first.
         My.Settings.Save()
     End Sub

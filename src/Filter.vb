@@ -82,7 +82,7 @@ Public Class Filter
         ' Half width of the row's window, 2 for Degree 5 and 12 for Degree 25; an even Degree
         ' takes the next odd window, so 6 gives 3.
         c = Degree \ 2
-        divisor = coef(indxCoefDeg, 13)
+        divisor = coef(indxCoefDeg, CoefLen)
         ' Only points with c neighbours on both sides are smoothed. Degree 5 gives (17*x(p) +
         ' 12*(x(p-1) + x(p+1)) - 3*(x(p-2) + x(p+2))) / 35.
         For p = c To DataIn.Length - c - 1

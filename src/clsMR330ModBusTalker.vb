@@ -14,11 +14,6 @@ Imports System.Collections.Concurrent
 ''' </summary>
 Public Class clsMR330ModBusTalker
 
-    Public Enum eDeviceType
-        MR320 = 1
-        MR330 = 2
-    End Enum
-
     Public Enum enumReadWrite_reg
         FIRMWARE_VERSION = 1028
         Serial_number = 1032

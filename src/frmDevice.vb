@@ -9,19 +9,19 @@ Public Class frmDevice
         If rbMR320.Checked = True Then
 
             My.Settings.Mode = OpMode.Normal
-            My.Settings.Device = DEVICES.MR320
+            My.Settings.Device = Devices.MR320
         ElseIf rbMR330.Checked = True Then
 
             My.Settings.Mode = OpMode.Normal
-            My.Settings.Device = DEVICES.MR330
+            My.Settings.Device = Devices.MR330
         ElseIf rbAnalyze.Checked = True Then
 
             My.Settings.Mode = OpMode.Analyzer
-            My.Settings.Device = DEVICES.None
+            My.Settings.Device = Devices.None
         ElseIf rbSimulate.Checked = True Then
 
             My.Settings.Mode = OpMode.Simulate
-            My.Settings.Device = DEVICES.None
+            My.Settings.Device = Devices.None
 
         End If
         ' Persists the user settings so the choice holds for later runs.

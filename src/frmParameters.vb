@@ -32,7 +32,7 @@ Public Class frmParameters
         'fill the options in Operating Mode
         Select Case My.Settings.Mode
             ' Mode 2 is not handled here. An unlisted value checks no radio button.
-            Case 0
+            Case OpMode.Normal
                 'standard
                 rbModeNormal.Checked = True
                 grpBoxCalibrate.Enabled = False
@@ -40,10 +40,10 @@ Public Class frmParameters
                     ' The current count is shown only in normal mode.
                     txtPosition.Text = MR330.R001_PositionCount
                 End If
-            Case 1
+            Case OpMode.Analyzer
                 rbModeAnalyzer.Checked = True
                 grpBoxCalibrate.Enabled = False
-            Case 3
+            Case OpMode.Simulate
                 rbModeSimulator.Checked = True
                 grpBoxCalibrate.Enabled = False
         End Select
@@ -72,7 +72,7 @@ Public Class frmParameters
             ' SelectedItem only takes a string equal to an item. Example: 10.2 gives "10.20",
             ' which is in the Device 2 list, and 10 gives " 10" in the other list. With no equal
             ' item, nothing is selected.
-            cbSampleInterval.SelectedItem = If(My.Settings.Device = 2, SampleInterval.ToString("0.00"), SampleInterval.ToString.PadLeft(3))
+            cbSampleInterval.SelectedItem = If(My.Settings.Device = Devices.MR330, SampleInterval.ToString("0.00"), SampleInterval.ToString.PadLeft(3))
 
             txtSmoothPos.Text = My.Settings.SmoothPosition
             txtSmoothVelocity.Text = My.Settings.SmoothVelocity
@@ -152,7 +152,7 @@ Public Class frmParameters
         ' This also drops the items defined in the designer.
         cbSampleInterval.Items.Clear()
 
-        If My.Settings.Device = 2 Then
+        If My.Settings.Device = Devices.MR330 Then
 
             cbSampleInterval.Items.Add("1.70")
             cbSampleInterval.Items.Add("3.40")
@@ -163,7 +163,7 @@ Public Class frmParameters
             cbSampleInterval.Items.Add("100.30")
             cbSampleInterval.Items.Add("200.60")
 
-        ElseIf My.Settings.Device = 1 Then
+        ElseIf My.Settings.Device = Devices.MR320 Then
 
             cbSampleInterval.Items.Add("  1")
             cbSampleInterval.Items.Add("  2")
@@ -360,11 +360,11 @@ Public Class frmParameters
 
     Private Sub rbMode_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbModeSimulator.CheckedChanged, rbModeAnalyzer.CheckedChanged
         If rbModeNormal.Checked Then
-            My.Settings.Mode = 0
+            My.Settings.Mode = OpMode.Normal
         ElseIf rbModeAnalyzer.Checked Then
-            My.Settings.Mode = 1
+            My.Settings.Mode = OpMode.Analyzer
         ElseIf rbModeSimulator.Checked Then
-            My.Settings.Mode = 3
+            My.Settings.Mode = OpMode.Simulate
         End If
         ' Any mode change flags a restart for the caller to read.
         RestartRequired = True
