@@ -203,7 +203,6 @@ Partial Public Class EvviZa
                 SetMenusModeNormal()
                 btnGetFiles.Visible = False
                 btnFileDelete.Visible = False
-                btnGetFiles.Visible = False
                 lblDevice.Text = MR330.R400_DeviceName
                 Simulate = False
                 lblDevice.Text = lblDevice.Text + " connected"
@@ -223,7 +222,6 @@ Partial Public Class EvviZa
                 lblParamValues.Visible = True
                 btnGetFiles.Visible = True
                 btnFileDelete.Visible = True
-                btnGetFiles.Visible = True
                 SetMenusAnalyzer()
             Case OpMode.Simulate
                 '' Mode is Simulate
@@ -235,7 +233,6 @@ Partial Public Class EvviZa
                 btnGetFiles.Visible = False
                 SetMenusSimulator()
                 btnFileDelete.Visible = False
-                btnGetFiles.Visible = False
 
         End Select
     End Sub
@@ -253,7 +250,6 @@ Partial Public Class EvviZa
         mnuSetupEncoder.Enabled = True
         mnuParameters.Enabled = True
         tbSimLevel.Visible = False
-        cbWatch.Visible = False
     End Sub
 
     Private Sub SetMenusAnalyzer()
@@ -403,9 +399,7 @@ Partial Public Class EvviZa
         '' Stops the monitor. Turns off the hardware and then processes the last data packet
         LedMonitorON.Tag = False
         LedMonitorON.Value = False
-        Dim RetVal As DialogResult
-        If Simulate Then
-        Else
+        If Not Simulate Then
             ' Streaming is turned off first, then a 100 ms pause allows for data still in transit
             ' before the final processing.
             MR330.R238_SetTalker = 0
@@ -414,12 +408,11 @@ Partial Public Class EvviZa
         btnStartMonitor.Text = "Start"
         btnStartMonitor.BackColor = Color.LimeGreen
         btnStartMonitor.ForeColor = Color.LavenderBlush
-        RetVal = DialogResult.Yes
         ' The trigger is cleared before processData runs, so the final processing is not gated by
         ' an active trigger.
         pktTrigger.Clear()
         processData(Now)
-        Return RetVal
+        Return DialogResult.Yes
 
     End Function
 
@@ -665,7 +658,7 @@ Partial Public Class EvviZa
         Static SimValue As Integer
         ' The upper bound is PacketSize, so the array has PacketSize+1 elements. Only the first
         ' PacketSize are filled and passed on.
-        Dim Data((PacketSize + 1) - 1) As Int32
+        Dim Data(PacketSize) As Int32
         Dim Tmp As Int32
         Dim I As Int32
         For I = 0 To PacketSize - 1

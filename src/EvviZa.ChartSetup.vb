@@ -350,7 +350,6 @@ Partial Public Class EvviZa
 
             'Sets Y axis, other than Y2 or Accel to disabled
             .AxisY.MajorGrid.Enabled = False
-            .AxisY.MajorGrid.Enabled = False
             .AxisY.MajorTickMark.Enabled = False
             .AxisY.LabelStyle.Enabled = True
             .AxisY.Minimum = 0

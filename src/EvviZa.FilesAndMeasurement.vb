@@ -101,8 +101,7 @@ Partial Public Class EvviZa
         Dim FileExt As String
         Dim ChartImage As Bitmap
         If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
-            FileExt = SaveFileDialog1.FileName
-            FileExt = Path.GetExtension(FileExt).ToLower
+            FileExt = Path.GetExtension(SaveFileDialog1.FileName).ToLower
             ChartImage = GetCombineWindows()
             Select Case FileExt
                 Case ".bmp"

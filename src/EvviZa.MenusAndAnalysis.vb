@@ -358,7 +358,7 @@ Partial Public Class EvviZa
     Private Sub tsmnuGrabData_Click(ByVal sender As Object, ByVal e As EventArgs) _
         Handles tsmnuGrabData.Click
         Dim strWriteCSV As IO.StringWriter = New IO.StringWriter
-        Dim StartIndex, EndIndex, i, PointCount As Integer
+        Dim StartIndex, i, PointCount As Integer
         Dim Area As ChartArea
         Dim TText As String
         Dim Tchar As String
@@ -367,7 +367,6 @@ Partial Public Class EvviZa
         Dim ProgressBar As frmWait
         Dim ViewMax As Integer
         Dim OrigTime As Date
-        Dim T_d As TimeSpan
 
         Me.Refresh()
         Application.DoEvents()
@@ -384,7 +383,6 @@ Partial Public Class EvviZa
         Try
             OrigTime = New DateTime(PvtTime(2), PvtTime(1), PvtTime(0), PvtTime(3), PvtTime(4), PvtTime(5))
         Catch ex As Exception
-            OrigTime = Nothing
             ' An unparsable time falls back to the current time, so the export still gets a date.
             OrigTime = Now
         End Try
@@ -401,8 +399,7 @@ Partial Public Class EvviZa
             LogTimeStart = 0
         End If
         PointCount = ViewMax - StartIndex
-        T_d = New System.TimeSpan(0, 0, 0, 0, LogTimeStart - 0)
-        OrigTime = OrigTime.Add(T_d)
+        OrigTime = OrigTime.Add(New System.TimeSpan(0, 0, 0, 0, LogTimeStart))
 
         strWriteCSV.WriteLine(Chart1.Titles(0).Text)
         strWriteCSV.WriteLine("Subject" & vbTab & CType(Chart1.Annotations("anSubject"), TextAnnotation).Text)

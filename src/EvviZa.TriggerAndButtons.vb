@@ -100,6 +100,5 @@ Partial Public Class EvviZa
     End Class
 
     Private Delegate Sub SetTextCallback(ByVal Data() As Integer, ByVal NumPoints As Integer)
-    Private Delegate Sub TriggerEventEventHandler(ByVal TimeOccurred As DateTime)
 
 End Class

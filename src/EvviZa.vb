@@ -68,7 +68,7 @@ Partial Public Class EvviZa
     Private EventStart, EventLast As Integer
     Private Packet As New clsFileOps.clsCSV_Data
     Private LoadCtr As PerformanceCounter
-    Private Event TriggerEvent As TriggerEventEventHandler
+    Private Event TriggerEvent(ByVal TimeOccurred As DateTime)
     Private Sub EvviZa_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim MyFormat As New Globalization.CultureInfo("en-US", True)
         ' Forces en-US formatting on this thread, so numbers are formatted and parsed with a '.'

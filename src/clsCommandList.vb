@@ -50,8 +50,7 @@ Public Class clsCommandList
             myCmdDef(0) = New clsCmdDefinition
             myCmdDef(0).Parameter = "Device Name"
             ' Register is kept as text because some identifiers contain letters, such as "1A".
-            ' CStr(16) and the literal "16" give the same string.
-            myCmdDef(0).Register = CStr(16)
+            myCmdDef(0).Register = "16"
             myCmdDef(0).Mode = cmdMode.Read_Only
             myCmdDef(0).Unit = "-"
             ' Text parameters carry -1 in both limits. That value is copied into the table as it
@@ -64,7 +63,7 @@ Public Class clsCommandList
 
             myCmdDef(1) = New clsCmdDefinition
             myCmdDef(1).Parameter = "Firmware Version"
-            myCmdDef(1).Register = CStr(17)
+            myCmdDef(1).Register = "17"
             myCmdDef(1).Mode = cmdMode.Read_Only
             myCmdDef(1).Unit = "-"
             myCmdDef(1).MinValue = -1
@@ -75,7 +74,7 @@ Public Class clsCommandList
 
             myCmdDef(2) = New clsCmdDefinition
             myCmdDef(2).Parameter = "Serial Number"
-            myCmdDef(2).Register = CStr(18)
+            myCmdDef(2).Register = "18"
             ' The serial number becomes writable only when this environment variable matches. The
             ' check runs once, when the table is built, so setting the variable later does not
             ' change an existing instance. Any other value, or no variable at all, leaves it
@@ -94,7 +93,7 @@ Public Class clsCommandList
 
             myCmdDef(3) = New clsCmdDefinition
             myCmdDef(3).Parameter = "Address"
-            myCmdDef(3).Register = CStr(12)
+            myCmdDef(3).Register = "12"
             myCmdDef(3).Mode = cmdMode.Read_Write
             myCmdDef(3).Unit = "byte"
             myCmdDef(3).MinValue = 17
@@ -105,7 +104,7 @@ Public Class clsCommandList
 
             myCmdDef(4) = New clsCmdDefinition
             myCmdDef(4).Parameter = "Resolution"
-            myCmdDef(4).Register = CStr(10)
+            myCmdDef(4).Register = "10"
             myCmdDef(4).Mode = cmdMode.Read_Write
             myCmdDef(4).Unit = "counts"
             myCmdDef(4).MinValue = 98
@@ -116,7 +115,7 @@ Public Class clsCommandList
 
             myCmdDef(5) = New clsCmdDefinition
             myCmdDef(5).Parameter = "Cal Interval"
-            myCmdDef(5).Register = CStr(11)
+            myCmdDef(5).Register = "11"
             myCmdDef(5).Mode = cmdMode.Read_Write
             myCmdDef(5).Unit = "3s step"
             myCmdDef(5).MinValue = 1
@@ -138,7 +137,7 @@ Public Class clsCommandList
 
             myCmdDef(7) = New clsCmdDefinition
             myCmdDef(7).Parameter = "Divider"
-            myCmdDef(7).Register = CStr(21)
+            myCmdDef(7).Register = "21"
             myCmdDef(7).Mode = cmdMode.Read_Write
             myCmdDef(7).Unit = "counts"
             myCmdDef(7).MinValue = 2
@@ -149,7 +148,7 @@ Public Class clsCommandList
 
             myCmdDef(8) = New clsCmdDefinition
             myCmdDef(8).Parameter = "Voltage Mode"
-            myCmdDef(8).Register = CStr(23)
+            myCmdDef(8).Register = "23"
             myCmdDef(8).Mode = cmdMode.Read_Write
             myCmdDef(8).Unit = "-"
             myCmdDef(8).MinValue = 0
@@ -160,7 +159,7 @@ Public Class clsCommandList
 
             myCmdDef(9) = New clsCmdDefinition
             myCmdDef(9).Parameter = "Voltage Scale"
-            myCmdDef(9).Register = CStr(24)
+            myCmdDef(9).Register = "24"
             myCmdDef(9).Mode = cmdMode.Read_Write
             myCmdDef(9).Unit = "RPM"
             myCmdDef(9).MinValue = 10
@@ -171,7 +170,7 @@ Public Class clsCommandList
 
             myCmdDef(10) = New clsCmdDefinition
             myCmdDef(10).Parameter = "Voltage Filter"
-            myCmdDef(10).Register = CStr(25)
+            myCmdDef(10).Register = "25"
             myCmdDef(10).Mode = cmdMode.Read_Write
             myCmdDef(10).Unit = "ms"
             myCmdDef(10).MinValue = 1
@@ -182,7 +181,7 @@ Public Class clsCommandList
 
             myCmdDef(11) = New clsCmdDefinition
             myCmdDef(11).Parameter = "Current Mode"
-            myCmdDef(11).Register = CStr(26)
+            myCmdDef(11).Register = "26"
             myCmdDef(11).Mode = cmdMode.Read_Write
             myCmdDef(11).Unit = "-"
             myCmdDef(11).MinValue = 0
@@ -193,7 +192,7 @@ Public Class clsCommandList
 
             myCmdDef(12) = New clsCmdDefinition
             myCmdDef(12).Parameter = "Current Scale"
-            myCmdDef(12).Register = CStr(27)
+            myCmdDef(12).Register = "27"
             myCmdDef(12).Mode = cmdMode.Read_Write
             myCmdDef(12).Unit = "RPM"
             myCmdDef(12).MinValue = 10
@@ -204,7 +203,7 @@ Public Class clsCommandList
 
             myCmdDef(13) = New clsCmdDefinition
             myCmdDef(13).Parameter = "Current Filter"
-            myCmdDef(13).Register = CStr(28)
+            myCmdDef(13).Register = "28"
             myCmdDef(13).Mode = cmdMode.Read_Write
             myCmdDef(13).Unit = "ms"
             myCmdDef(13).MinValue = 1

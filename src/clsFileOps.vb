@@ -168,9 +168,8 @@ Public Class clsFileOps
     End Function
 
     Public Function GetTimeString(ByVal MyDateTime As DateTime) As String
-        Dim Dt As DateTime = MyDateTime
         ' The hour is not padded. Minutes and seconds always have two digits.
-        Return (Dt.Hour & ":" & Dt.Minute.ToString.PadLeft(2, "0") & ":" & Dt.Second.ToString.PadLeft(2, "0"))
+        Return (MyDateTime.Hour & ":" & MyDateTime.Minute.ToString.PadLeft(2, "0") & ":" & MyDateTime.Second.ToString.PadLeft(2, "0"))
     End Function
 
     Public Function GetNowTimeString() As String
@@ -194,10 +193,8 @@ Public Class clsFileOps
 
     Public Function GetTimeStampedFilename(ByVal Prefix As String, _
                                            ByVal TimeOccurred As DateTime) As String
-        Dim DT As New DateTime
-        DT = TimeOccurred
-        myFileName = Prefix & "_" & DT.Year.ToString & DT.Month.ToString.PadLeft(2, "0") & DT.Day.ToString.PadLeft(2, "0") & _
-                                    "-" & DT.Hour.ToString.PadLeft(2, "0") & DT.Minute.ToString.PadLeft(2, "0") & DT.Second.ToString.PadLeft(2, "0")
+        myFileName = Prefix & "_" & TimeOccurred.Year.ToString & TimeOccurred.Month.ToString.PadLeft(2, "0") & TimeOccurred.Day.ToString.PadLeft(2, "0") & _
+                                    "-" & TimeOccurred.Hour.ToString.PadLeft(2, "0") & TimeOccurred.Minute.ToString.PadLeft(2, "0") & TimeOccurred.Second.ToString.PadLeft(2, "0")
 
         Return myFileName
     End Function

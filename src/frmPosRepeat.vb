@@ -132,13 +132,11 @@ Public Class frmPosRepeat
         txtLandMarkPos.Clear()
         txtMeanLandMark.Clear()
         txtStdDevLandMark.Clear()
-        txtStdDevLandMark.Clear()
         txtLandMarkSamples.Clear()
 
         txtScanPos.Clear()
         txtMeanScan.Clear()
         txtStdDevScan.Clear()
-        txtScanSamples.Clear()
         txtScanSamples.Clear()
 
     End Sub
