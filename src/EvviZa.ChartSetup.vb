@@ -492,7 +492,7 @@ Partial Public Class EvviZa
     End Sub
 #End Region
 
-#Region "Annotations (Index, Progress, ?)"
+#Region "Measurement Annotations"
 
     Private Sub AddCursorAnnotation()
         'Assign object to the Chart1 collection

@@ -3,7 +3,7 @@ Option Explicit On
 Public Class frmPosRepeat
 
 
-#Region " Windows Form Designer generated code "
+#Region " Form events "
 
     Private Sub frmPosRepeat_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         txtLandMarkPos.Clear()
