@@ -422,7 +422,7 @@ Partial Public Class EvviZa
         '' on different threads by making sure that the correct thread is used to set the Label.Text field
         Dim Millimeters As Double
         Static EventCntr As Integer
-        Static I As Integer
+        Dim I As Integer
         ' Callers run on the timer or serial event thread. Invoke re-enters this routine on the UI
         ' thread and blocks the caller until it finishes.
         If Me.Chart1.InvokeRequired Then

@@ -372,7 +372,6 @@ Partial Public Class EvviZa
         Application.DoEvents()
 
         Area = Chart1.ChartAreas(0)
-        ReDim PvtTime(5)
         TText = CType(Chart1.Annotations("anTime"), TextAnnotation).Text
         TText = TText.Replace("'", " ")
         TText = TText.Replace(" ", "")

@@ -59,8 +59,8 @@ Public Class clsDiagnosticReport
         LoadForm.Close()
 
         ' Retrieve the Serial Number
-        CMD = clsMR330ModBusTalker.clsCommands.FindItem(1032, MR330.ListCommands)
-        ' A missing register 1032 gives the placeholder, so the file name and header still form.
+        CMD = clsMR330ModBusTalker.clsCommands.FindItem(clsMR330ModBusTalker.enumReadWrite_reg.Serial_number, MR330.ListCommands)
+        ' A missing serial number register gives the placeholder, so the file name and header still form.
         If CMD Is Nothing Then
             SER_NUM = "SSSSS"
         Else
@@ -68,7 +68,7 @@ Public Class clsDiagnosticReport
         End If
 
         ' Retrieve the PRAG Version Number
-        CMD = clsMR330ModBusTalker.clsCommands.FindItem(1028, MR330.ListCommands)
+        CMD = clsMR330ModBusTalker.clsCommands.FindItem(clsMR330ModBusTalker.enumReadWrite_reg.FIRMWARE_VERSION, MR330.ListCommands)
         If CMD Is Nothing Then
             FW_VERS = "VVVVV"
         Else

@@ -112,7 +112,6 @@ Public Class clsFileOps
         Dim Tm As Double
         Dim Indx As Integer
         Dim WStrg As String
-        Dim Grate As Double = 0.0
         '******************************************************************
         If GenerateFileName Then
             ' GetTimeStampedFilename also stores the name in myFileName, so GetFileName returns
@@ -143,7 +142,6 @@ Public Class clsFileOps
         FHeader.SerialNumber = mySerialNumber
         PrepareFile(FHeader)
         '******************************************************************
-        Grate = My.Settings.GearRatio
         Application.DoEvents()
 
         ' DataV and DataA must be at least as long as DataP; the file is closed either way.
