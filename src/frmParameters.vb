@@ -250,7 +250,7 @@ Public Class frmParameters
 
         Dim CurrentValue As Double
         Dim ActualLengthValue As Double
-        Dim ActualLengthPC As Double
+        Dim CalculatedGearRatio As Double
         Dim DiameterString As String
         Dim oldScaleFactor As Double
 
@@ -288,11 +288,11 @@ Public Class frmParameters
             ' This is the inverse of the ScaleFactor formula. Example: 10.934 mm over 1000 counts
             ' gives about 48.55. With a zero count the Double division yields Infinity or NaN
             ' rather than an exception.
-            ActualLengthPC = ActualLengthValue * 13950 / (CurrentValue * Math.PI)
+            CalculatedGearRatio = ActualLengthValue * 13950 / (CurrentValue * Math.PI)
             ' Writing this box runs txtGearRatio_TextChanged, which sets LastChanged back to
             ' "Diameter" and stores its own clamped GearRatio before the next line overwrites it.
-            txtGearRatio.Text = ActualLengthPC.ToString("0.00000")
-            GearRatio = ActualLengthPC
+            txtGearRatio.Text = CalculatedGearRatio.ToString("0.00000")
+            GearRatio = CalculatedGearRatio
             ScaleFactor = Math.PI * GearRatio / 13950
         End If
 
