@@ -612,36 +612,35 @@ Partial Public Class EvviZa
     Private Sub MakeAverage(ByVal DataSource() As Double, ByRef DataOut() As Double, ByVal Avgnum As Integer)
         Dim TmpSmth(DataSource.Length - 1) As Double
         Dim Average As Double
-        Dim count, i, avg, loop1, loop2 As Integer
+        Dim i, avg, WindowEnd, CenterOffset As Integer
 
         ' Reads go through a copy, so DataSource and DataOut may be the same array without reading
         ' already-averaged values.
         Array.Copy(DataSource, TmpSmth, DataSource.Length)
 
-        count = Avgnum
-        loop1 = count - 1
+        WindowEnd = Avgnum - 1
         ' The average goes to the window's centre: offset 1 for Avgnum 3, 2 for 5 and 3 for 7.
-        loop2 = count \ 2
-        For i = 0 To TmpSmth.Length - count - 1
+        CenterOffset = Avgnum \ 2
+        For i = 0 To TmpSmth.Length - Avgnum - 1
             Average = 0
-            For avg = i To i + loop1
+            For avg = i To i + WindowEnd
                 Average = Average + TmpSmth(avg)
             Next
-            DataOut(i + loop2) = Average / count
+            DataOut(i + CenterOffset) = Average / Avgnum
         Next
 
-        ' The first loop leaves i one past its last value, Length - count, so avg is the last
+        ' The first loop leaves i one past its last value, Length - Avgnum, so avg is the last
         ' index it wrote; every later slot copies that value. Example: 10 points, Avgnum 4, give
         ' the last written index 7, and slots 7 to 9 all hold it.
-        avg = i + loop2 - 1
+        avg = i + CenterOffset - 1
         For i = avg To DataOut.Length - 1
             DataOut(i) = DataOut(avg)
         Next
 
-        ' The first loop2 slots never get a window of their own, so they repeat the first averaged
-        ' value.
-        For i = 0 To loop2
-            DataOut(i) = DataOut(loop2)
+        ' The first CenterOffset slots never get a window of their own, so they repeat the first
+        ' averaged value.
+        For i = 0 To CenterOffset
+            DataOut(i) = DataOut(CenterOffset)
         Next
 
     End Sub
