@@ -60,7 +60,6 @@ Partial Public Class EvviZa
                 My.Settings.Comport = MR330.ComPortName
                 My.Settings.Save()
             Else
-                My.Settings.Mode = OpMode.Analyzer
                 My.Settings.Mode = OpMode.Normal
                 My.Settings.Save()
             End If
@@ -117,7 +116,6 @@ Partial Public Class EvviZa
             ' replaces the saved ratio. For example, 485000 becomes 48.5.
             If GearRatio >= 480000 And GearRatio <= 490000 Then
                 My.Settings.GearRatio = GearRatio / 10000
-                ScaleFactor = GetScalefactor(My.Settings.GearRatio)
             End If
             ScaleFactor = GetScalefactor(My.Settings.GearRatio)
             ' This is the hardware tick used as the divisor for the talker value at start.
@@ -159,7 +157,6 @@ Partial Public Class EvviZa
                 My.Settings.Comport = MR330.ComPortName
                 My.Settings.Save()
             Else
-                My.Settings.Mode = OpMode.Analyzer
                 My.Settings.Mode = OpMode.Normal
                 My.Settings.Save()
             End If
