@@ -594,7 +594,9 @@ Public Class MainWindowTests
         Assert.Equal(before + 1, jobs())
         Assert.Equal(2, w.Chart1.Series("Position").BorderWidth)
 
-        WhenShown(Function(c) TypeOf c.FindForm() Is PrintPreviewDialog AndAlso c.Visible, Sub(c) c.FindForm().Close())
+        ' The preview draws its page when it first paints: it is closed once it has (or after 5 s).
+        Dim shown = DateTime.Now
+        WhenShown(Function(c) TypeOf c.FindForm() Is PrintPreviewDialog AndAlso c.Visible AndAlso (pages = 2 OrElse DateTime.Now > shown.AddSeconds(5)), Sub(c) c.FindForm().Close())
         w.mnuPrintPreview.PerformClick()
         Assert.Equal(2, pages)
 
